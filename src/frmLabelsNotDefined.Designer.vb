@@ -1,0 +1,111 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLabelsNotDefined
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmLabelsNotDefined))
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+        Me.Command1 = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        Me.ToolTip1.Active = True
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Text = "Template Labels"
+        Me.ClientSize = New System.Drawing.Size(471, 212)
+        Me.Location = New System.Drawing.Point(3, 23)
+        Me.ControlBox = False
+        Me.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("frmLabelsNotDefined.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Enabled = True
+        Me.KeyPreview = False
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.HelpButton = False
+        Me.WindowState = System.Windows.Forms.FormWindowState.Normal
+        Me.Name = "frmLabelsNotDefined"
+        Me.Command1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Command1.Text = "OK"
+        Me.Command1.Size = New System.Drawing.Size(81, 25)
+        Me.Command1.Location = New System.Drawing.Point(376, 176)
+        Me.Command1.TabIndex = 0
+        Me.Command1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Command1.BackColor = System.Drawing.SystemColors.Control
+        Me.Command1.CausesValidation = True
+        Me.Command1.Enabled = True
+        Me.Command1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Command1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Command1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Command1.TabStop = True
+        Me.Command1.Name = "Command1"
+        Me.Label2.Text = "In order to apply this template you need to assign the labels in the template to " & _
+            "the settings for each custodian:"
+        Me.Label2.Size = New System.Drawing.Size(425, 33)
+        Me.Label2.Location = New System.Drawing.Point(16, 48)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.Enabled = True
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.UseMnemonic = True
+        Me.Label2.Visible = True
+        Me.Label2.AutoSize = False
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.Label2.Name = "Label2"
+        Me.Label1.Text = "The mother/father/other labels in this template do not match the defaults that ar" & _
+            "e set for your system."
+        Me.Label1.Size = New System.Drawing.Size(425, 33)
+        Me.Label1.Location = New System.Drawing.Point(16, 8)
+        Me.Label1.TabIndex = 1
+        Me.Label1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Enabled = True
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.UseMnemonic = True
+        Me.Label1.Visible = True
+        Me.Label1.AutoSize = False
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.Label1.Name = "Label1"
+        Me.Controls.Add(Command1)
+        Me.Controls.Add(Label2)
+        Me.Controls.Add(Label1)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+#End Region
+End Class
