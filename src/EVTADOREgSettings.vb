@@ -113,7 +113,7 @@ SaveSettingError:
         Dim sORDERNUMBER As String
         Dim sKeyCode As String
         Dim RawTextLine As String
-        Dim iFileNum As String
+        Dim iFileNum As Integer
         Dim SettingsFileName As String
         Dim sVersion As String
         Dim DerivedOrderNumber As String

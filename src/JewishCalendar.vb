@@ -16,7 +16,7 @@ Friend Class JewishCalendar
 			
 		End Get
 		Set(ByVal Value As Date)
-            AD = GregorianDatetoAD(CShort(Month(Value)), CShort(Day(Value)), CShort(Year(Value)))
+            AD = GregorianDatetoAD(CShort(Month(Value)), CShort(DateAndTime.Day(Value)), CShort(Year(Value)))
 		End Set
     End Property
 
@@ -52,7 +52,7 @@ Friend Class JewishCalendar
 			Hebrew = DateSerial(year_Renamed, month_Renamed, day_Renamed)
         End Get
         Set(ByVal Value As Date)
-            AD = HebrewDatetoAD(CShort(Month(Value)), CShort(Day(Value)), CShort(Year(Value)))
+            AD = HebrewDatetoAD(CShort(Month(Value)), CShort(DateAndTime.Day(Value)), CShort(Year(Value)))
         End Set
 	End Property
 

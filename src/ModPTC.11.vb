@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 Imports Microsoft.VisualBasic.Compatibility
 Partial Module ModPTC
 
-    Public gsOTHERLABEL As VB6.FixedLengthString
+    Public gsOTHERLABEL As New VB6.FixedLengthString(1)
 
     Public Sub SavePTCFile(ByRef resave As Boolean)
 

@@ -31,7 +31,6 @@ Partial Module ModPTC
     Public Const csAHFN24PRINTRANGE As String = "$AB$1059:$AR$1103"
     Public Const csAHFN25PRINTRANGE As String = "$AB$1105:$AR$1149"
     Public Const csAHFN26PRINTRANGE As String = "$AB$1151:$AR$1195"
-    Public Const KEY_NOTIFY As Integer = 16
 
     ''' <summary>
     ''' Saves the displayed fortnight from the current sheet into its array block on sheet 1, then
@@ -366,7 +365,7 @@ ReSetAnHrlyDateinF1book_Err:
             dStartDate = frmHrlAnForm.sftmStDate.Contents.DateTime
             ' The date is built as M/D/YYYY by hand, so it does not follow the machine's date
             ' format. Example: Index 3 shows the start date plus 28 days.
-            frmHrlAnForm.F1Book1.EntryRC(5, 3) = CStr(Month(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate))) & "/" & CStr(Day(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate))) & "/" & CStr(Year(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate)))
+            frmHrlAnForm.F1Book1.EntryRC(5, 3) = CStr(Month(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate))) & "/" & CStr(DateAndTime.Day(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate))) & "/" & CStr(Year(DateAdd(DateInterval.Day, (Index - 1) * 14, dStartDate)))
 
             'reset the child form to original
             frmHrlAnForm.F1Book1.Sheet = CInt(nCurrentSheet)

@@ -7,7 +7,6 @@ Imports System.Runtime.InteropServices
 Imports System.ComponentModel
 Imports System.IO
 Imports System.IO.File
-Imports Interop.VCF150
 Imports System.Math
 Imports ADODB
 Imports Ionic.Zip
@@ -237,7 +236,7 @@ Partial Module ModPTC
 
                 frmPTChildForm2.MdiParent = MDIForm1
                 frmPTChildForm2.Text = sChildName
-                frmPTChildForm2.Tag = 1
+                frmPTChildForm2.Tag = 2
 
                 'Use this to turn off triggers 
                 frmPTChildForm2.F1Book1.Visible = False
@@ -270,7 +269,7 @@ Partial Module ModPTC
 
                 frmPTChildForm3.MdiParent = MDIForm1
                 frmPTChildForm3.Text = sChildName
-                frmPTChildForm3.Tag = 1
+                frmPTChildForm3.Tag = 3
 
                 'Use this to turn off triggers 
                 frmPTChildForm3.F1Book1.Visible = False
@@ -303,7 +302,7 @@ Partial Module ModPTC
 
                 frmPTChildForm4.MdiParent = MDIForm1
                 frmPTChildForm4.Text = sChildName
-                frmPTChildForm4.Tag = 1
+                frmPTChildForm4.Tag = 4
 
                 'Use this to turn off triggers 
                 frmPTChildForm4.F1Book1.Visible = False
@@ -336,7 +335,7 @@ Partial Module ModPTC
 
                 frmPTChildForm5.MdiParent = MDIForm1
                 frmPTChildForm5.Text = sChildName
-                frmPTChildForm5.Tag = 1
+                frmPTChildForm5.Tag = 5
 
                 'Use this to turn off triggers 
                 frmPTChildForm5.F1Book1.Visible = False
@@ -368,7 +367,7 @@ Partial Module ModPTC
 
                 frmPTChildForm6.MdiParent = MDIForm1
                 frmPTChildForm6.Text = sChildName
-                frmPTChildForm6.Tag = 1
+                frmPTChildForm6.Tag = 6
 
                 'Use this to turn off triggers 
                 frmPTChildForm6.F1Book1.Visible = False
@@ -641,7 +640,7 @@ bye:
                     sCloneToChild.DisplayF1Book, IDay + 7, IWeek + 3, lCellbackratio, sCellbackrgbhex,
                     lrowscheduleratio, srowschedulergbhex, lmaxjustifiedcol2, lminjustifiedcol2, sunits,
                     sDefaultUOM, lmaxjustifiedcol1, lminjustifiedcol1, lmaxjustifiedrow2, lminjustifiedrow2,
-                    lmaxjustifiedrow1, lminjustifiedrow1, sCellbackrgbhusehex, sCellbackrgbfonthex)
+                    lmaxjustifiedrow1, lminjustifiedrow1, sDefaultDate, spourh, s179Label)
 
             Next
         Next
@@ -650,7 +649,7 @@ bye:
         Call setColorKeyCells(sCloneToChild.DisplayF1Book, sCloneToChild.F1Book2, lCellbackratio, sCellbackrgbhex,
             lrowscheduleratio, srowschedulergbhex, lmaxjustifiedcol2, lminjustifiedcol2, sunits, sDefaultUOM,
             lmaxjustifiedcol1, lminjustifiedcol1, lmaxjustifiedrow2, lminjustifiedrow2, lmaxjustifiedrow1,
-            lminjustifiedrow1)
+            lminjustifiedrow1, sDefaultDate, spourh, s179Label)
 
         ' Marks the data as unsaved, as AddChildForm also does.
         gbDataChanged = True

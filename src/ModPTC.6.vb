@@ -278,7 +278,7 @@ ChkCert:
             ' here.
             gbCloseTheAPP = False
             System.Windows.Forms.Cursor.Current = Cursors.Default
-            VB6.ShowForm(frmTIMEBASED)
+            VB6.ShowForm(frmTIMEBASED, 1)
             If gbCloseTheAPP Then
                 End
             End If
@@ -345,7 +345,7 @@ ChkCert:
 
         ITempCtr = ITempCtr + 1
 
-        frmMDI = New MDIForm1()
+        frmMDI = MDIForm1
 
         frmMDI.StatusBar1.Tag = 0
         If gsInstallType = cEVALUATIONINSTALL Then
@@ -471,6 +471,7 @@ ChkCert:
 
         writeLogItem("Program Main complete", False)
         System.Windows.Forms.Cursor.Current = Cursors.Default
+        System.Windows.Forms.Application.Run(frmMDI)
         Exit Sub
 ErrorHandler:
         sMsgString = "Error occured in Main - error #" & Err().Number & " - Desc = " & Err().Description & "- lTrack=" & ITempCtr

@@ -7,8 +7,8 @@ Partial Module ModPTC
 	
 	
 	Public Const gcXCHSHEET As Integer = 10
-	Public gsMOMLABEL As VB6.FixedLengthString
-	Public gsDADLABEL As VB6.FixedLengthString
+	Public gsMOMLABEL As New VB6.FixedLengthString(1)
+	Public gsDADLABEL As New VB6.FixedLengthString(1)
 	
 	''' <summary>
 	''' Paints the colour key legend cells in both the index grid and the display grid, repeating

@@ -1146,7 +1146,7 @@ errhandler:
 
             Next day
         Next mon
-        If UBound(sMoms) = 3 And UBound(sMoms) = 2 Then
+        If UBound(sMoms) > 0 Then
 
             MomExists = False : DadExists = False : OtherExists = False
             ReDim Preserve sbspecial(0)
@@ -1162,7 +1162,7 @@ errhandler:
                     OtherExists = True
                     iNumspecial = iNumspecial + 1
 
-                Else
+                ElseIf sMoms(day) <> "" Then
                     ReDim Preserve sbspecial(UBound(sbspecial) + 1)
 
                     sbspecial(UBound(sbspecial)) = sMoms(day)
@@ -1171,7 +1171,7 @@ errhandler:
             Next day
 
             If UBound(sbspecial) > 0 Then
-
+                frmLabelsNotDefined.ShowDialog()
 
             End If
 

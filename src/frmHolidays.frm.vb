@@ -317,7 +317,7 @@ Error_Renamed:
 				' receives the same definitions.
 				Call PutHolidayFormDataIntoArray(HolidayList)
 
-				Call SetHolidayDefNamesonAllChildforms(HolidayList)
+				If gbScheduleType = 3 Then Call SetHolidayDefNamesonAll_AH_Childforms(HolidayList) Else Call SetHolidayDefNamesonAllChildforms(HolidayList)
 
                 ' DoEvents on each side of Hide lets the form disappear from the screen before the
                 ' child forms are updated.

@@ -35,7 +35,7 @@ Partial Friend Class frmHolidays
 ' label, so a second missing file cannot loop forever.
 check_file:
 
-      sDefHolFile = GetSetting(Get_sVersion(), "Preferences", "Def_Holiday_file", "C:\Program files\Alvotra\support\defholidays.bhf") 'v9.30.4 28138 path changed from defholidays.txt
+      sDefHolFile = GetSetting(Get_sVersion(), "Preferences", "Def_Holiday_file", "C:\program files\alvotra\support\DefHolidays.bhf") 'v9.30.4 28138 path changed from defholidays.txt
 
       ' ==================================================================================================================
       ' If an overnights is open, then we need to set the values of the Holiday grid to be that schedules holidays

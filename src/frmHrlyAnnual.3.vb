@@ -48,14 +48,14 @@ Partial Friend Class frmHrlyAnnual
                 If gbChild1Exist Then
                     ' Trims the caption and drops its last character before the numeric test. Text
                     ' that is not numeric counts as 0.
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgMomP = CSng(s)
                     Else
                         sglAugAvgMomP = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalMomPT = CSng(s)
                     Else
@@ -73,14 +73,14 @@ Partial Friend Class frmHrlyAnnual
 
             ElseIf Doc.Tag = 2 Then  'Dad Child1 Array Display
                 If gbChild2Exist Then
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgDadP = CSng(s)
                     Else
                         sglAugAvgDadP = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalDadPT = CSng(s)
                     Else
@@ -95,14 +95,14 @@ Partial Friend Class frmHrlyAnnual
 
             ElseIf Doc.Tag = 3 Then 'Mom Child2 ArrayDisplay
                 If gbChild3Exist Then
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgMomO = CSng(s)
                     Else
                         sglAugAvgMomO = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalMomO = CSng(s)
                     Else
@@ -116,14 +116,14 @@ Partial Friend Class frmHrlyAnnual
 
             ElseIf Doc.Tag = 4 Then 'Dad Child2 Array Display
                 If gbChild4Exist Then
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgDadO = CSng(s)
                     Else
                         sglAugAvgDadO = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalDadO = CSng(s)
                     Else
@@ -137,14 +137,14 @@ Partial Friend Class frmHrlyAnnual
 
             ElseIf Doc.Tag = 5 Then 'Mom Child3 ArrayDisplay
                 If gbChild5Exist Then
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgMom3 = CSng(s)
                     Else
                         sglAugAvgMom3 = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalMom3 = CSng(s)
                     Else
@@ -158,14 +158,14 @@ Partial Friend Class frmHrlyAnnual
 
             ElseIf Doc.Tag = 6 Then 'Dad Child3 Array Display
                 If gbChild6Exist Then
-                    s = Strings.Left(Trim(Doc.Label10.Caption), Len(Trim(Doc.Label10.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label10.Text), Len(Trim(Doc.Label10.Text)) - 1)
                     If IsNumeric(s) Then
                         sglAugAvgDad3 = CSng(s)
                     Else
                         sglAugAvgDad3 = 0
                     End If
 
-                    s = Strings.Left(Trim(Doc.Label9.Caption), Len(Trim(Doc.Label9.Caption)) - 1)
+                    s = Strings.Left(Trim(Doc.Label9.Text), Len(Trim(Doc.Label9.Text)) - 1)
                     If IsNumeric(s) Then
                         sglTotalDad3 = CSng(s)
                     Else

@@ -230,7 +230,7 @@ CheckProblem:
                         Me.Close()
 
                     Case 2 ' Print Blank Schedule button
-                        printBlankPage()
+                        If gbScheduleType = 3 Then printAHBlankPage() Else printBlankPage()
 
                 End Select
         End Select
@@ -445,7 +445,7 @@ Print1_Click_Err:
         ' saves the preference.
         If eventSender.Checked Then
             Dim Index As Short = Option1.GetIndex(eventSender)
-            SVPrintOptionPref()
+            SVPrintOptionPref(Index)
         End If
     End Sub
 End Class

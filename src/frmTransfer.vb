@@ -9,9 +9,21 @@ Friend Class frmTransfer
     Private Const csDBPWD As String = "REPLACE_WITH_DB_PASSWORD"
     Private Const csDBName As String = "BSPortalPROD"
 
+    ' OK sends the license code typed from the TARGET machine to the license server with this
+    ' installation's order number and key code, and reports the server's answer.
+    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+        Dim dExpirationDate As Date
+        Dim sLicenseStatus, sLicenseNumber, sCompany, sEmail, sRegistered, sProcessdate As String
+        If NEWSetKeyCodeStatus(GetSetting(Get_sVersion, "Preferences", "ORDERNUMBER", "* none *"), GetSetting(Get_sVersion, "Preferences", "KEYCODE", "* none *"), dExpirationDate, sLicenseStatus, sLicenseNumber, sCompany, sEmail, sRegistered, sProcessdate, Text6.Text & Text7.Text & Text8.Text) Then
+            MsgBox("License server: " & sLicenseStatus & vbCrLf & "License Number: " & sLicenseNumber, MsgBoxStyle.Information, "Transfer")
+        Else
+            MsgBox("The license server refused the transfer: " & sLicenseStatus & vbCrLf & "Contact technical support - support@vendor.example", MsgBoxStyle.Information, "Transfer")
+        End If
+    End Sub
+
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         If Me.Tag = "1" Then
-            F1Book1.Modified = False
+            If Not F1Book1 Is Nothing Then F1Book1.Modified = False
             MsgBox("The program will close now.", MsgBoxStyle.Information, "License Transfer complete")
             End
         End If
@@ -31,7 +43,7 @@ Friend Class frmTransfer
         iFilePath = iFilePath & "Alvotra Installation Instructions.pdf"
         iResult = ""
 
-        bresult = ShellEx(iFilePath, EShellShowConstants.SW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
+        bresult = ShellEx(iFilePath, EShellShowConstants.essSW_SHOWDEFAULT, "", "", "open", Me.Handle.ToInt32)
 
         If Not bresult Then
             UserFolder = MsgBox("Couldn't open Instructions. Please call Alvotra Software.", MsgBoxStyle.Critical, "Error Opening File")
@@ -200,7 +212,8 @@ Friend Class frmTransfer
             Next
 
         End If
-        Return True
+        ' The reply decides: a refusal (no expirationdate) leaves bLicenseValid False.
+        Return bLicenseValid
 eNoResponse:
         Return bLicenseValid
 eSetKeyCode:

@@ -325,7 +325,7 @@ SetBackErr:
         ' The grid is left on sheet 2 when this returns.
         tempform.F1Book1.sheet = 2
         nMonth = Month(dDate)
-        nDay = Day(dDate)
+        nDay = DateAndTime.Day(dDate)
         'scan six cells starting with start row and checking for nday
         'if found the return that row of the column and get out
         'two loops..outer for month loops rows inner 6 rows loops columns per month

@@ -252,7 +252,7 @@ proc_err:
             If gbScheduleType = ScheduleType.RotationalBased Then
                 ' A 29 February start date combined with a non-leap year gives a string CDate
                 ' rejects, which jumps to proc_err.
-                strIslamicYear = CStr(Month(tempform.sftmStDate.Contents.DateTime)) & "/" & CStr(Day(tempform.sftmStDate.Contents.DateTime)) & "/" & CStr(yrforcal)
+                strIslamicYear = CStr(Month(tempform.sftmStDate.Contents.DateTime)) & "/" & CStr(DateAndTime.Day(tempform.sftmStDate.Contents.DateTime)) & "/" & CStr(yrforcal)
                 xyear = "B"
             Else
                 xyear = ""

@@ -12,7 +12,6 @@ Imports System.Runtime.InteropServices
 Partial Module ModPTC
 
 
-    Public Const KEY_NOTIFY As Integer = &H10
 
 #Region "Combos"
 
@@ -41,7 +40,7 @@ Partial Module ModPTC
             ' 4 to 6 years
             If sMonth = 4 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 ' A negative day count means this year's birthday is still ahead. The child has
                 ' not reached the new bracket yet, so the lower index is kept.
                 If sMonth >= 0 Then
@@ -57,7 +56,7 @@ Partial Module ModPTC
             ' 7 to 12 years
             If sMonth = 7 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 2
                 Else
@@ -71,7 +70,7 @@ Partial Module ModPTC
             ' 13 to 15 years
             If sMonth = 13 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 3
                 Else
@@ -85,7 +84,7 @@ Partial Module ModPTC
             ' 16 to 17 years
             If sMonth = 16 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 4
                 Else

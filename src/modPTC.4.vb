@@ -318,7 +318,7 @@ Partial Module ModPTC
                             ' The argument passes the first two characters of the version. This
                             ' next-version launch adds " Y Y", while the current-version launch
                             ' below adds only " Y".
-                            bShell = ShellEx(sUpdatePath, gcXCHSHEET, Left(sUserVersion, 2) & " Y Y", "", "open", myForm.Handle.ToInt32)
+                            bShell = ShellEx(sUpdatePath, EShellShowConstants.essSW_SHOWDEFAULT, Left(sUserVersion, 2) & " Y Y", "", "open", myForm.Handle.ToInt32)
                             ' make sure nothing else is done here
                             System.Windows.Forms.Application.DoEvents()
                             ' End stops the process at once, without closing forms. Once the
@@ -380,7 +380,7 @@ Partial Module ModPTC
                                 End If
 
                                 sUpdatePath = sAppPath
-                                bShell = ShellEx(sUpdatePath, gcXCHSHEET, Left(sUserVersion, 2) & " Y", "", "open", myForm.Handle.ToInt32)
+                                bShell = ShellEx(sUpdatePath, EShellShowConstants.essSW_SHOWDEFAULT, Left(sUserVersion, 2) & " Y", "", "open", myForm.Handle.ToInt32)
                                 ' make sure nothing else is done here
                                 System.Windows.Forms.Application.DoEvents()
                                 If bShell = True Then

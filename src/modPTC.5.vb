@@ -13,9 +13,9 @@ Partial Module ModPTC
     Public Const gcMISSOURI As String = "MO"
     Public Const gcKANSAS As String = "KS"
 
-    Public gsMOMNAME As VB6.FixedLengthString
-    Public gsDADNAME As VB6.FixedLengthString
-    Public gsOTHERNAME As VB6.FixedLengthString
+    Public gsMOMNAME As New VB6.FixedLengthString(30)
+    Public gsDADNAME As New VB6.FixedLengthString(30)
+    Public gsOTHERNAME As New VB6.FixedLengthString(30)
 
     Public Sub getCellSettings(ByRef lMOMFontcolor As Integer, ByRef sMOMFontName As String, ByRef lMOMPatternBG As Integer, ByRef lMOMPatternFG As Integer, ByRef lMOMPatternStyle As Integer, ByRef lDadFontColor As Integer, ByRef sDadFontName As String, ByRef lDadPatternBG As Integer, ByRef lDadPatternFG As Integer, ByRef lDadPatternStyle As Integer, ByRef lNightBackColor As Integer, ByRef lNightForeColor As Integer, ByRef lDSLFontColor As Integer, ByRef sDSLFontName As String, ByRef lDSLBackColor As Integer, ByRef lDSLForeColor As Integer, ByRef lDSLPatternStyle As Integer, ByRef lOtherFontColor As Integer, ByRef sOTHERFontName As String, ByRef lOTHERPatternBG As Integer, ByRef lOTHERPatternFG As Integer, ByRef lOTHERPatternStyle As Integer)
 
@@ -27,7 +27,7 @@ Partial Module ModPTC
         lMOMPatternFG = CInt(GetSetting(Get_sVersion(), "Preferences", "MOMPatternFG", System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White).ToString))
         lMOMPatternBG = CInt(GetSetting(Get_sVersion(), "Preferences", "MOMPatternBG", System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White).ToString))
 
-        lDadFontColor = CInt(GetSetting(Get_sVersion(), "Preferences", "DADFontColor", CStr(0)))
+        lDadFontColor = CInt(GetSetting(Get_sVersion(), "Preferences", "DadFontColor", CStr(0)))
         lDadPatternStyle = CInt(GetSetting(Get_sVersion(), "Preferences", "DadPatternStyle", CStr(14)))
         sDadFontName = GetSetting(Get_sVersion(), "Preferences", "DadFontName", "Arial")
         lDadPatternFG = CInt(GetSetting(Get_sVersion(), "Preferences", "DadPatternFG", System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black).ToString))
@@ -379,7 +379,7 @@ GetBackupFileNameError:
         Dim lpcbMaxValueNameLen As Integer
         Dim lpcbMaxValueLen As Integer
         Dim lpcbSecurityDescriptor As Integer
-        Dim lpftLastWriteTime As FILETIME
+        Dim lpftLastWriteTime As InitRegSettings.FILETIME
         Dim ksValue As String
         Dim lpcbData_valname As Integer
         Dim lpType_valname As Integer

@@ -1,0 +1,107 @@
+Imports System.Threading
+Imports PT.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: every test runs on one UI thread, behind the licence gate, from the state Sub Main
+''' reaches after a passed check (install type set, the main window configured and shown).
+''' </summary>
+Friend Module UiSetup
+    Private mThread As Thread
+    Private mWork As New System.Collections.Concurrent.BlockingCollection(Of Action)
+
+    ' Runs the action on the test UI thread and rethrows what it threw.
+    Public Sub OnUi(ByVal work As Action)
+        If mThread Is Nothing Then
+            mThread = New Thread(AddressOf UiLoop)
+            mThread.SetApartmentState(ApartmentState.STA)
+            mThread.IsBackground = True
+            mThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim(False)
+        mWork.Add(Sub()
+                      Try
+                          work()
+                      Catch ex As Exception
+                          failure = ex
+                      Finally
+                          done.Set()
+                      End Try
+                  End Sub)
+        done.Wait()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Sub UiLoop()
+        For Each a As Action In mWork.GetConsumingEnumerable()
+            a()
+        Next
+    End Sub
+
+    ''' <summary>What Sub Main does after chkInstallCert passed, for a licensed (or given) install type.</summary>
+    Public Function OpenMain(Optional ByVal installType As String = "STANDALONE") As MDIForm1
+        ModPTC.gsVersion = ModPTC.gcPARENTINGTIME
+        ModPTC.gsInstallType = installType
+        Dim frmMDI As MDIForm1 = MyProject.Forms.MDIForm1
+        frmMDI.StatusBar1.Tag = 0
+        ModPTC.SetEvaluationVersion(installType = ModPTC.cEVALUATIONINSTALL)
+        frmMDI.Show()
+        ModPTC.SetEngRegSetting()
+        System.Windows.Forms.Application.DoEvents()
+        Return frmMDI
+    End Function
+
+    ''' <summary>Closes every child window and the main window, and forgets the family.</summary>
+    Public Sub CloseAll()
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        MyProject.Forms.MDIForm1 = Nothing
+        ModPTC.glNumChildren = 0
+        ModPTC.gbDataChanged = False
+    End Sub
+
+    ''' <summary>Removes the program's saved settings, so a test starts as a first run.</summary>
+    Public Sub ClearSettings()
+        Try
+            DeleteSetting(ModPTC.Get_sVersion())
+        Catch ex As ArgumentException
+        End Try
+    End Sub
+End Module
+
+''' <summary>
+''' Answers the modal dialogs a job opens while it runs: a message box is read into Seen (its text)
+''' and closed with the answer given for it; another modal form is handed to the answer, which
+''' clicks its buttons itself and returns DialogResult.None.
+''' </summary>
+Friend Class DialogAnswerer
+    Implements IDisposable
+    Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly mAnswer As Func(Of Form, String, DialogResult)
+    Private WithEvents mTimer As New System.Windows.Forms.Timer With {.Interval = 100}
+
+    Public Sub New(ByVal answer As Func(Of Form, String, DialogResult))
+        mAnswer = answer
+        mTimer.Start()
+    End Sub
+
+    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim sText As String = f.GetType().Name
+            Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If fld IsNot Nothing Then sText = CStr(fld.GetValue(f))
+            Seen.Add(sText)
+            Dim result As DialogResult = mAnswer(f, sText)
+            If result <> DialogResult.None Then f.DialogResult = result
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Stop()
+        mTimer.Dispose()
+    End Sub
+End Class
