@@ -60,6 +60,7 @@ CheckProblem:
         Dim strPrinterName As String
         Dim sVersion As String
         Dim CheckPrintToPDF As String
+        CheckPrintToPDF = GetSetting(Get_sVersion(), "Preferences", "PrintToPDF", "0")
 
         On Error GoTo Print1_Click_Err
 

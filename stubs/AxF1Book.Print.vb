@@ -39,6 +39,8 @@ Namespace AxVCF150
             Dim pages As List(Of PrintPage) = Nothing
             Dim idx As Integer = 0
             doc.DocumentName = IO.Path.GetFileName(mFileName)
+            Dim sPrinter As String = New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer().DeviceName
+            If sPrinter <> "" Then doc.PrinterSettings.PrinterName = sPrinter
             doc.DefaultPageSettings.Landscape = PrintLandscape
             AddHandler doc.BeginPrint, Sub()
                                            pages = Nothing
@@ -49,11 +51,19 @@ Namespace AxVCF150
                                           Dim w As Single = e.PageBounds.Width - l - PrintRightMargin * 100
                                           Dim h As Single = e.PageBounds.Height - t - PrintBottomMargin * 100
                                           If pages Is Nothing Then pages = PrintPages(w, h)
+                                          Dim fk As Single = 1
+                                          If Not doc.PrintController.IsPreview Then
+                                              ' Mono places text on a printer page as if its units were points:
+                                              ' draw in points, 0.72 of them to 1/100 inch, with fonts to match.
+                                              e.Graphics.PageUnit = GraphicsUnit.Point
+                                              e.Graphics.ScaleTransform(0.72F, 0.72F)
+                                              fk = 1 / 0.72F
+                                          End If
                                           Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
-                                          Dim hf As New Font("Arial", 10)
+                                          Dim hf As New Font("Arial", 10 * fk)
                                           If PrintHeader <> "" Then e.Graphics.DrawString(PrintHeader, hf, Brushes.Black, New RectangleF(l, 0, w, t), sf)
                                           If PrintFooter <> "" Then e.Graphics.DrawString(PrintFooter, hf, Brushes.Black, New RectangleF(l, t + h, w, PrintBottomMargin * 100), sf)
-                                          If idx < pages.Count Then DrawPage(e.Graphics, pages(idx), l, t, w)
+                                          If idx < pages.Count Then DrawPage(e.Graphics, pages(idx), l, t, w, fk)
                                           idx += 1
                                           e.HasMorePages = idx < pages.Count
                                       End Sub
@@ -109,7 +119,7 @@ Namespace AxVCF150
             Return l
         End Function
 
-        Private Sub DrawPage(ByVal g As Graphics, ByVal pg As PrintPage, ByVal l As Single, ByVal t As Single, ByVal w As Single)
+        Private Sub DrawPage(ByVal g As Graphics, ByVal pg As PrintPage, ByVal l As Single, ByVal t As Single, ByVal w As Single, ByVal fk As Single)
             Dim k As Single = 100.0F / 1440 * pg.Scale
             Dim rows As New List(Of Single()), cols As New List(Of Single())
             Dim y As Single = t, x As Single = 0
@@ -127,7 +137,7 @@ Namespace AxVCF150
             For Each c As Single() In cols
                 c(1) += x0
             Next
-            DrawCells(g, pg.S, rows, cols, PrintGridLines, pg.Scale)
+            DrawCells(g, pg.S, rows, cols, PrintGridLines, pg.Scale * fk)
         End Sub
 
     End Class

@@ -160,9 +160,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 	Public Class Printer
 		Private m_Settings As New PrinterSettings
 
-		' The name of the system's default printer (empty when there is none).
+		' The name of the default printer (empty when there is none): the program's own choice in
+		' PRINTER (as CUPS reads it) when that printer is installed, else the system's.
 		Public ReadOnly Property DeviceName() As String
 			Get
+				Dim sChosen As String = Environment.GetEnvironmentVariable("PRINTER")
+				If sChosen <> "" AndAlso PrinterSettings.InstalledPrinters.Cast(Of String)().Contains(sChosen) Then Return sChosen
 				Return m_Settings.PrinterName
 			End Get
 		End Property
