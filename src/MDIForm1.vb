@@ -161,6 +161,7 @@ ErrorHandler:
         Dim D As Object
         Dim oldyear, Prompt, newyear As String
         Dim Ycntr, Ytot As Integer
+        Dim oProgress As New frmProgress
         If gbScheduleType <> 2 Then 'just in case
             GoTo LeaveChangeYear
         End If
@@ -207,7 +208,6 @@ ChangeYear:
                 System.Windows.Forms.Application.DoEvents()
                 'change holiday dates to new year in each OV child form
                 Ytot = colDocuments.Count
-                Dim oProgress As New frmProgress
                 oProgress.ProgressBar1.Maximum = 100
                 oProgress.ProgressBar1.Minimum = 0
                 oProgress.ProgressBar1.Value = 0
@@ -256,7 +256,7 @@ ChangeYear:
             GoTo ChangeYear
         End If
 LeaveChangeYear:
-        frmProgress.Close()
+        oProgress.Close()
         Cursor.Current = Cursors.Default
         Exit Sub
 ' Any error shows its message and then takes the normal exit, so the cursor is restored.
@@ -575,6 +575,10 @@ FastSwitchDone:
     ''' glNumChildren becomes the larger of colDocuments.Count and the open MDI child count, e.g. 3
     ''' and 2 give 3.
     ''' </summary>
+    Private Sub StatusBar1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StatusBar1.TextChanged
+        ' The code writes the StatusStrip's own Text, which it does not paint; its one panel shows it.
+        _StatusBar1_Panel1.Text = StatusBar1.Text
+    End Sub
     Public Sub GetNumberMDIChildren()
         If colDocuments.Count > MdiChildren.Length Then
             glNumChildren = colDocuments.Count
@@ -1112,6 +1116,7 @@ LeaveNew:
             ActiveMdiChild.Close()
             System.Windows.Forms.Application.DoEvents()
             gbREMOVECHILD = False
+            gbCANCEL = False
             gbDataChanged = True
             Call GetNumberMDIChildren()
         End If
@@ -1494,6 +1499,8 @@ GetChildNameAndBirthday:
 ' existence flag. The six-children path reaches here without setting gbCANCEL.
 CancelAddChild:
         StatusBar1.Tag = 0
+        ' The form's constructor made it an MDI child; one that was never added must not be counted.
+        If ikd = 0 Then child1form.MdiParent = Nothing
         child1form.F1Book1.Recalc()
         Select Case ikd
             Case 1

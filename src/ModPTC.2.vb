@@ -180,15 +180,15 @@ Partial Module ModPTC
 
         Application.DoEvents()
 
-        ' The flag is True only while the six forms are constructed. Only the form matching
-        ' iRetCode is used afterwards.
+        ' The flag is True only while the form is constructed. Only the form matching iRetCode
+        ' is made and used afterwards.
         gbINITIALFORMLOAD = True
-        frmPTChildForm1 = New frmPTMainForm
-        frmPTChildForm2 = New frmPTMainForm
-        frmPTChildForm3 = New frmPTMainForm
-        frmPTChildForm4 = New frmPTMainForm
-        frmPTChildForm5 = New frmPTMainForm
-        frmPTChildForm6 = New frmPTMainForm
+        If iRetCode = 1 Then frmPTChildForm1 = New frmPTMainForm
+        If iRetCode = 2 Then frmPTChildForm2 = New frmPTMainForm
+        If iRetCode = 3 Then frmPTChildForm3 = New frmPTMainForm
+        If iRetCode = 4 Then frmPTChildForm4 = New frmPTMainForm
+        If iRetCode = 5 Then frmPTChildForm5 = New frmPTMainForm
+        If iRetCode = 6 Then frmPTChildForm6 = New frmPTMainForm
         gbINITIALFORMLOAD = False
 
         Select Case iRetCode
@@ -605,7 +605,7 @@ bye:
         Dim lmaxjustifiedrow2 As Integer
         Dim lminjustifiedrow2 As Integer
         Dim lmaxjustifiedrow1 As Integer
-        Dim lminjustifiedrow1 As Integer
+        Dim lminjustifiedrow1 As String ' receives getCellSettings' 14th value, the D-S-L font name
         Dim sDefaultDate As String
         Dim spourh As String
         Dim s179Label As String

@@ -154,16 +154,16 @@ Partial Module ModPTC
                 addChildProgress.Show()
                 System.Windows.Forms.Application.DoEvents()
 
-                ' The flag is true only while the six forms are constructed, so their load code
-                ' can tell this is an initial load. Only the form for the chosen slot is used
+                ' The flag is true only while the form is constructed, so its load code can tell
+                ' this is an initial load. Only the form for the chosen slot is made and used
                 ' afterwards.
                 gbINITIALFORMLOAD = True
-                ChildPtrForm1 = New frmPTANNUALForm
-                ChildPtrForm2 = New frmPTANNUALForm
-                ChildPtrForm3 = New frmPTANNUALForm
-                ChildPtrForm4 = New frmPTANNUALForm
-                ChildPtrForm5 = New frmPTANNUALForm
-                ChildPtrForm6 = New frmPTANNUALForm
+                If childNumber = 1 Then ChildPtrForm1 = New frmPTANNUALForm
+                If childNumber = 2 Then ChildPtrForm2 = New frmPTANNUALForm
+                If childNumber = 3 Then ChildPtrForm3 = New frmPTANNUALForm
+                If childNumber = 4 Then ChildPtrForm4 = New frmPTANNUALForm
+                If childNumber = 5 Then ChildPtrForm5 = New frmPTANNUALForm
+                If childNumber = 6 Then ChildPtrForm6 = New frmPTANNUALForm
                 gbINITIALFORMLOAD = False
 
                 Select Case childNumber

@@ -446,11 +446,8 @@ Errhandler:
                     iCurSheet = cForm.F1Book1.Sheet
                     ' year showing on sheet 1
                     getCurrentYear = cForm.F1Book1.get_TextSRC(1, 18, 3)
-                    ' The cell holds an OLE Automation date serial; 45292 is 1 January 2024,
-                    ' giving "2024". If the conversion raises an error, the function returns what
-                    ' it last held, which is the raw cell text, and the active sheet isn't
-                    ' restored.
-                    getCurrentYear = CStr(Year(CDate(VB6.Format(DateTime.FromOADate(CDbl(getCurrentYear)), "Medium Date"))))
+                    ' The cell holds the year itself, as Change Year and ApplyOverNightTemplate
+                    ' read it.
 
                     cForm.F1Book1.Sheet = iCurSheet
                     Return getCurrentYear
@@ -2154,7 +2151,7 @@ errhandler:
 
         For j = 3 To 48
             If IsNumeric(tempform.F1Book1.get_TextRC(j, 4)) And IsNumeric(tempform.F1Book1.get_TextRC(j, 5)) And tempform.F1Book1.get_TextRC(j, 6) = 1 Then
-                If CDate(tempform.F1Book1.get_TextRC(j, 4)) <= dLocalDate And CDate(tempform.F1Book1.get_TextRC(j, 5)) >= dLocalDate Then
+                If Date.FromOADate(CDbl(tempform.F1Book1.get_TextRC(j, 4))) <= dLocalDate And Date.FromOADate(CDbl(tempform.F1Book1.get_TextRC(j, 5))) >= dLocalDate Then
                     sHolName = tempform.F1Book1.get_TextRC(j, 3)
                     IsOVHoliday = True
                     Exit For

@@ -77,6 +77,8 @@ Partial Friend Class frmHrlyAnnual
         ' example, index 3 (ThirteenToFifteen) selects sheet 5 and writes 4. Command2_Click uses
         ' the same plus-two mapping.
         F1Book1.Sheet = Combo1.SelectedIndex + 2
+        ' The new sheet shows the current fortnight first, so Command2_Click below saves it, not the sheet's old grid.
+        SetCurrentFortnightArray(Me, CShort(Text1.Text))
 
         DisplayF1Book.AllowInCellEditing = False
         F1Book1.AllowInCellEditing = False
@@ -170,6 +172,8 @@ Partial Friend Class frmHrlyAnnual
                 ShowForm(frmAnHourlyCopy, VB6.FormShowConstants.Modal, MDIForm1)
 
                 'load values
+                ' The grid first takes the copied-to fortnight, so Command2_Click's save keeps the copy.
+                SetCurrentFortnightArray(Me, CShort(Text1.Text))
                 Command2_Click(Command2.Item(CShort(Text1.Text)), New System.EventArgs())
 
                 gbDataChanged = True

@@ -6,7 +6,7 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Friend Class frmHrlyAnnual
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmHrlyAnnual_FormClosed(eventSender As Object, eventArgs As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmHrlyAnnual_FormClosed(eventSender As Object, eventArgs As FormClosingEventArgs) Handles Me.FormClosing
         ' Any failing step, such as removing a key that is not in colDocuments, is skipped and the
         ' close carries on.
         On Error Resume Next
@@ -16,6 +16,8 @@ Partial Friend Class frmHrlyAnnual
         Dim AllDataSaveFlag As Boolean
         Dim child As frmHrlyAnnual
         Dim Cancel As Integer
+        ' Children close before the main window's FormClosing runs, which sets gbExiting.
+        If eventArgs.CloseReason = CloseReason.MdiFormClosing Then gbExiting = True
 
 
         '  If the system is in evaluation mode then
@@ -96,11 +98,11 @@ Partial Friend Class frmHrlyAnnual
                     End Select
 
                     '   decrement the number of children for this family
+                    MDIForm1.GetNumberMDIChildren()
                     ModPTC.glNumChildren = ModPTC.glNumChildren - 1
 
                     '    remove the document from the collection
                     MDIForm1.colDocuments.Remove(lDoc)
-                    MDIForm1.GetNumberMDIChildren()
 
 ResetForm:
 
@@ -275,6 +277,7 @@ NextChild2:             Next child
             SetPDFEnabled()
         End If
 NormalExit:
+        eventArgs.Cancel = Cancel
         writeLogItem("frmHrlyAnnual.Form_Unload complete", False)
     End Sub
 
@@ -286,7 +289,7 @@ NormalExit:
     Public Function ResetWeekBtnColor(ByRef Index As Short) As Boolean
         'reset color for all buttons
         For i As Integer = 1 To 26
-            Command2(i).BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            Command2(i).BackColor = System.Drawing.SystemColors.Control
         Next i
         Command2(Index).BackColor = System.Drawing.ColorTranslator.FromOle(&H8080FF)
 
@@ -418,12 +421,12 @@ NormalExit:
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
-        ' These two pass the menu strip as sender, where the other items pass the form.
-        MDIForm1.mnuDaySchooltoMom_Click(ContextMenuStrip1, New EventArgs())
+        ' Items 4 and 5 pass the matching Children-menu item, whose index the handler checks.
+        MDIForm1.mnuDaySchooltoMom_Click(MDIForm1.mnuDaySchoolParentSwitch(1), New EventArgs())
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
-        MDIForm1.mnuDaySchooltoDad_Click(ContextMenuStrip1, New EventArgs())
+        MDIForm1.mnuDaySchooltoDad_Click(MDIForm1.mnuDaySchoolParentSwitch(2), New EventArgs())
     End Sub
 
     Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click

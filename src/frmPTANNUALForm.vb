@@ -407,7 +407,7 @@ Friend Class frmPTANNUALForm
                     If IsNumeric(F1Book1.TextRC(eventArgs.nRow, eventArgs.nCol)) Then
                         nSheet = F1Book1.Sheet
                         F1Book1.Sheet = 6
-                        dNoteDate = F1Book1.TextRC(eventArgs.nRow, eventArgs.nCol)
+                        dNoteDate = Date.FromOADate(F1Book1.TextRC(eventArgs.nRow, eventArgs.nCol))
                         If IsOVHoliday(Me, dNoteDate, holidaySummaryString) Then
                             Label5.Text = holidaySummaryString
                         Else
@@ -975,7 +975,7 @@ DONE:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub frmPTANNUALForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmPTANNUALForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim lastFilename As Object
         Dim msgFormat As Object
         Dim retval As Short
@@ -985,6 +985,8 @@ DONE:
         Dim UnloadMode As Integer
 
         On Error Resume Next
+        ' Children close before the main window's FormClosing runs, which sets gbExiting.
+        If eventArgs.CloseReason = CloseReason.MdiFormClosing Then gbExiting = True
 
 
         ' Evaluation installs always take the remove path with no data marked changed. When the
@@ -1043,9 +1045,9 @@ DONE:
                     Case Else
                         GoTo OUTOFHERE
                 End Select
+                MDIForm1.GetNumberMDIChildren()
                 glNumChildren = glNumChildren - 1
                 MDIForm1.colDocuments.Remove(ChildName)
-                MDIForm1.GetNumberMDIChildren()
 OUTOFHERE:
             Else
                 UnloadMode = -1
@@ -1169,6 +1171,7 @@ END_OF_LOOP:
             gbDataChanged = False
         End If
 SKIPFORMUNLOAD:
+        eventArgs.Cancel = (UnloadMode = -1)
         ' Runs on every path, including cancelled closes.
         SetPDFEnabled()
         Call writeLogItem("frmPTANNUALForm_FormClosed complete", False)

@@ -415,9 +415,10 @@ ResetBoxes:
                 Case "M", "m"
                     SetToParent(Me, "M")
             End Select
-        Else
-            DisplayF1Book.CancelEdit()
         End If
+        ' SetToParent has already put the upper-case label in both books, so the typed text
+        ' itself ("m" or "f" too) is never entered.
+        DisplayF1Book.CancelEdit()
 
     End Sub
 	
@@ -880,7 +881,7 @@ L1:
 	
 	'*****************************************************************
     Private Sub frmPTMainForm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is never cancelled here. All of the close logic runs in FormClosed.
+        ' Closing is never cancelled here. The close logic, which can cancel, is frmPTMainForm_FormClosed.
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
@@ -954,7 +955,7 @@ L1:
 		End If
 	End Sub
 
-    Private Sub frmPTMainForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPTMainForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Errors anywhere in the close handling are ignored, so the remaining cleanup steps still
         ' run.
         On Error Resume Next
@@ -966,6 +967,8 @@ L1:
         Dim x As Boolean
         Dim i As frmPTMainForm
         Dim Cancel As Integer
+        ' Children close before the main window's FormClosing runs, which sets gbEXITING.
+        If eventArgs.CloseReason = CloseReason.MdiFormClosing Then gbEXITING = True
 
         ' An evaluation install always takes the removal branch with the data marked unchanged. If
         ' the whole application is exiting, it calls Exit_The_System at once.
@@ -1026,13 +1029,13 @@ L1:
                             GoTo AutoLoadFamilySchedule
                     End Select
 
-                    ' The child count drops before GetNumberMDIChildren runs, so the MDI form sees
-                    ' the new total.
+                    ' The count is taken while this closing form is still an MDI child, then drops
+                    ' by one for it.
+                    MDIForm1.GetNumberMDIChildren()    'gets the number of mdi child windows open
                     glNumChildren = glNumChildren - 1
 
                     MDIForm1.colDocuments.Remove(ChildFormName)
 
-                    MDIForm1.GetNumberMDIChildren()    'gets the number of mdi child windows open
 
 AutoLoadFamilySchedule:
                 Else
@@ -1182,6 +1185,7 @@ Continue_Renamed:
             SetPDFEnabled()
         End If
 ExitCode:
+        eventArgs.Cancel = Cancel
         writeLogItem("frmPTmainform.Form_Unload complete", False)
     End Sub
 	
@@ -1198,12 +1202,12 @@ ExitCode:
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        ' Items 4 and 5 pass the context menu as the sender, while the other items pass this form.
-        MDIForm1.mnuDaySchooltoMom_Click(ContextMenuStrip1, New EventArgs)
+        ' Items 4 and 5 pass the matching Children-menu item, whose index the handler checks.
+        MDIForm1.mnuDaySchooltoMom_Click(MDIForm1.mnuDaySchoolParentSwitch(1), New EventArgs)
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
-        MDIForm1.mnuDaySchooltoDad_Click(ContextMenuStrip1, New EventArgs)
+        MDIForm1.mnuDaySchooltoDad_Click(MDIForm1.mnuDaySchoolParentSwitch(2), New EventArgs)
     End Sub
     Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
         MDIForm1.mnuChangeToDaySchLnch_Click(Me, New EventArgs)

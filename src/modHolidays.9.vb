@@ -77,7 +77,8 @@ PROC_ERR:
 
         Select Case Calendar
             Case "Hijri"
-                mydf.Calendar = New HijriCalendar
+                Dim oHijri As New HijriCalendar
+                Return Format(oHijri.GetDayOfMonth(DateConv), "00") & "/" & Format(oHijri.GetMonth(DateConv), "00") & "/" & oHijri.GetYear(DateConv)
             Case "Gregorian"
                 mydf.Calendar = New GregorianCalendar
             Case Else
@@ -124,9 +125,9 @@ PROC_ERR:
         Next
         ' we need to also map AM/PM tokens
         ' for cultures which use them
-        map.Add(culture.DateTimeFormat.AMDesignator, "AM")
+        If culture.DateTimeFormat.AMDesignator <> "" Then map.Add(culture.DateTimeFormat.AMDesignator, "AM")
 
-        map.Add(culture.DateTimeFormat.PMDesignator, "PM")
+        If culture.DateTimeFormat.PMDesignator <> "" Then map.Add(culture.DateTimeFormat.PMDesignator, "PM")
 
         Return map
     End Function

@@ -10,6 +10,7 @@ Imports PT.My
 Friend Module UiSetup
     Private mThread As Thread
     Private mWork As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private mDataCleared As Boolean
 
     ' Runs the action on the test UI thread and rethrows what it threw.
     Public Sub OnUi(ByVal work As Action)
@@ -43,6 +44,10 @@ Friend Module UiSetup
     ''' <summary>What Sub Main does after chkInstallCert passed, for a licensed (or given) install type.</summary>
     Public Function OpenMain(Optional ByVal installType As String = "STANDALONE") As MDIForm1
         ModPTC.gsVersion = ModPTC.gcPARENTINGTIME
+        ' The children's workbooks are copied from the templates only when missing: start from fresh copies.
+        Dim sData As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Alvotra")
+        If Not mDataCleared AndAlso IO.Directory.Exists(sData) Then IO.Directory.Delete(sData, True)
+        mDataCleared = True
         ModPTC.gsInstallType = installType
         Dim frmMDI As MDIForm1 = MyProject.Forms.MDIForm1
         frmMDI.StatusBar1.Tag = 0
