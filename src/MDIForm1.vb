@@ -499,7 +499,7 @@ FastSwitchDone:
         End Select
     End Sub
     Public Sub mnuHelpTopics_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpTopics.Click
-        System.Windows.Forms.Help.ShowHelpIndex(Me, Me.HelpProvider1.HelpNamespace)
+        ShellEx(Me.HelpProvider1.HelpNamespace, EShellShowConstants.essSW_SHOWNORMAL, "", "", "open", Me.Handle.ToInt32) 'Help.ShowHelpIndex does nothing on Mono
     End Sub
     Public Sub mnuLabels_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuLabels.Click
         VB6.ShowForm(frmLabels, 1, Me)

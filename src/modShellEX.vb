@@ -31,6 +31,8 @@ Module modShellEX
             Case EShellShowConstants.essSW_SHOWMAXIMIZED
                 psi.WindowStyle = ProcessWindowStyle.Maximized
         End Select
+        ' Mono runs an existing file only when it is executable: there a document goes to xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix AndAlso IO.File.Exists(sFile.Replace("\", "/")) AndAlso Not sFile.ToLower().EndsWith(".exe") Then psi.FileName = "xdg-open" : psi.Arguments = """" & sFile.Replace("\", "/") & """"
         Process.Start(psi)
         ShellEx = True
         Exit Function
