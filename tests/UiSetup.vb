@@ -53,6 +53,7 @@ Friend Module UiSetup
         frmMDI.StatusBar1.Tag = 0
         ModPTC.SetEvaluationVersion(installType = ModPTC.cEVALUATIONINSTALL)
         frmMDI.Show()
+        frmMDI.HelpProvider1.HelpNamespace = EVTADOREgSettings.GetAppPath() & ModPTC.Get_sVersion() & "w.chm"
         ModPTC.SetEngRegSetting()
         System.Windows.Forms.Application.DoEvents()
         Return frmMDI
@@ -66,6 +67,10 @@ Friend Module UiSetup
         MyProject.Forms.MDIForm1 = Nothing
         ModPTC.glNumChildren = 0
         ModPTC.gbDataChanged = False
+        ModPTC.gbCANCEL = False
+        ModPTC.gbScheduleType = 0
+        ModPTC.gbChild1Exist = False : ModPTC.gbChild2Exist = False : ModPTC.gbChild3Exist = False
+        ModPTC.gbChild4Exist = False : ModPTC.gbChild5Exist = False : ModPTC.gbChild6Exist = False
     End Sub
 
     ''' <summary>Removes the program's saved settings, so a test starts as a first run.</summary>
