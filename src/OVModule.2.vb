@@ -64,6 +64,9 @@ Partial Module OVModule
         WriteLine(nFile, 99, "OTHERLABEL", gsOTHERLABEL.Value)
 
         iWeek = 1
+        For j = 1 To 7
+            sWeek(j) = ""
+        Next j
         For i = 1 To UBound(CellDay)
             sWeek(CellDay(i).DayOfWeek) = CellDay(i).Custodian
             If CellDay(i).DayOfWeek = 7 Or i = UBound(CellDay) Then

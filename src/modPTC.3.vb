@@ -588,7 +588,7 @@ Err_ColortoRGB:
         ' Every fortnight button is reset to the system button-face colour. Button 1 is then
         ' highlighted and Text1 set to 1, so fortnight 1 starts as the current one.
         For NRow = 1 To 26
-            newChildView1.Command2(CShort(NRow)).BackColor = System.Drawing.ColorTranslator.FromOle(CInt(&H8000000F))
+            newChildView1.Command2(CShort(NRow)).BackColor = System.Drawing.SystemColors.Control
         Next NRow
         newChildView1.Command2(CShort(1)).BackColor = System.Drawing.ColorTranslator.FromOle(CInt(&H8080FF))
         newChildView1.Text1.Text = 1
