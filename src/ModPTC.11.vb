@@ -254,7 +254,7 @@ Partial Module ModPTC
         ' to the default file location
         If iExportPTFile Then
             ' Temporary PT8 file for exporting
-            sgbSwitchChar = Right(EVTADOREgSettings.GetBSSetting(Get_sVersion(), "Preferences", "Certificate", "none"), gcXCHSHEET)
+            sgbSwitchChar = Right(EVTADOREgSettings.GetBSSetting(Get_sVersion(), "Preferences", "CERTIFICATE", "none"), gcXCHSHEET)
 
             gsSwitchChar = GetSetting(Get_sVersion(), "Preferences", "Def_file_locs", "C:\program files\alvotra\support\") & "tempPT" & sgbSwitchChar & ".pt8"
             ' delete existing export file for this job

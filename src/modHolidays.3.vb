@@ -147,9 +147,9 @@ Partial Module modHolidays
             CaseForm.F1Book1.Col = 4 + nIncAddt : strTemp = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 4 + nIncAddt)
             ' A blank or non-date cell leaves the field unassigned. The form path stores "-" in
             ' that case instead.
-            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).StartDate = CDate(strTemp)
+            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).StartDate = If(IsNumeric(strTemp), DateTime.FromOADate(Val(strTemp)), CDate(strTemp))
             CaseForm.F1Book1.Col = 5 + nIncAddt : strTemp = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 5 + nIncAddt)
-            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).EndDate = CDate(strTemp)
+            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).EndDate = If(IsNumeric(strTemp), DateTime.FromOADate(Val(strTemp)), CDate(strTemp))
             CaseForm.F1Book1.Col = 6 + nIncAddt : HolidaySaveArray(HolIndex).Include = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 6 + nIncAddt)
 
         Next ArrayIndx
@@ -196,9 +196,9 @@ PutCurrentOVHolidayCaseDataIntoArray_error:
             CaseForm.F1Book1.Col = 3 : HolidaySaveArray(HolIndex).Name = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 3)
 
             CaseForm.F1Book1.Col = 4 + nIncAddt : strTemp = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 4 + nIncAddt)
-            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).StartDate = CDate(strTemp)
+            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).StartDate = If(IsNumeric(strTemp), DateTime.FromOADate(Val(strTemp)), CDate(strTemp))
             CaseForm.F1Book1.Col = 5 + nIncAddt : strTemp = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 5 + nIncAddt)
-            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).EndDate = CDate(strTemp)
+            If IsNumeric(strTemp) Or IsDate(strTemp) Then HolidaySaveArray(HolIndex).EndDate = If(IsNumeric(strTemp), DateTime.FromOADate(Val(strTemp)), CDate(strTemp))
             CaseForm.F1Book1.Col = 6 + nIncAddt : HolidaySaveArray(HolIndex).Include = CaseForm.F1Book1.get_TextSRC(nSheet, ArrayIndx, 6 + nIncAddt)
 
         Next ArrayIndx

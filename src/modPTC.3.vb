@@ -509,9 +509,6 @@ Err_ColortoRGB:
         newChildView1.Text = sChildName
         newChildView1.Tag = iChildNumber
 
-        newChildView1.F1Book1.Selection = newChildView1.F1Book1.DefinedName("CHILDNAME")
-        newChildView1.F1Book1.CtlText = sChildName
-
         Application.DoEvents()
         newChildView1.F1Book1.Visible = False ' cause this is not where we want to have this visible
 
@@ -521,6 +518,8 @@ Err_ColortoRGB:
         newChildView1.DisplayF1Book.FileName = sFileNameDest
         newChildView1.DisplayF2book2.FileName = sFileNameDest
         newChildView1.F1Book2.FileName = sFileNameDest
+        newChildView1.F1Book1.Selection = newChildView1.F1Book1.DefinedName("CHILDNAME")
+        newChildView1.F1Book1.CtlText = sChildName
         ' Repainting stays off until the form is shown, to avoid redrawing every cell during
         ' setup.
         newChildView1.DisplayF1Book.Repaint = False
