@@ -237,7 +237,7 @@ ChangeYear:
                     oPTANNUALDOC.gtdTransferTime.Text = ""
                     oPTANNUALDOC.txtNote.Text = ""
                     System.Windows.Forms.Application.DoEvents()
-                    oPTANNUALDOC.ckNoteMode.Checked = False
+                    oPTANNUALDOC.ckNoteMode.CheckState = CheckState.Unchecked
                     Ycntr = Ycntr + 1
                     oProgress.ProgressBar1.Value = Ycntr * (100 / Ytot)
                     System.Windows.Forms.Application.DoEvents()
@@ -257,6 +257,7 @@ ChangeYear:
         End If
 LeaveChangeYear:
         oProgress.Close()
+        frmProgress.Close() ' the one SetOVChildGridFromArray shows again after a defaulted day
         Cursor.Current = Cursors.Default
         Exit Sub
 ' Any error shows its message and then takes the normal exit, so the cursor is restored.

@@ -144,8 +144,9 @@ Namespace AxVCF150
             ViewLayout(rows, cols)
             Dim vs As Single = mViewScale / 100.0F
             DrawCells(g, mSheet, rows, cols, mShowGridLines, vs)
-            Dim hf As New Font("Arial", 8 * vs)
-            Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+            ' Drawing objects are disposed here: left to the finalizer, libgdiplus frees them while
+            ' the UI thread draws and Mono crashes.
+            Using hf As New Font("Arial", 8 * vs), sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
             If mShowColHeading Then
                 For Each c As Single() In cols
                     Dim rc As New RectangleF(c(1), 0, c(2), 18 * vs)
@@ -162,9 +163,14 @@ Namespace AxVCF150
                     g.DrawString(CStr(r(0)), hf, Brushes.Black, rc, sf)
                 Next
             End If
+            End Using
             If Focused Then
                 Dim a As Rectangle = CellRect(mRow, mCol)
-                If Not a.IsEmpty Then g.DrawRectangle(New Pen(Color.Black, 2), a)
+                If Not a.IsEmpty Then
+                    Using pn As New Pen(Color.Black, 2)
+                        g.DrawRectangle(pn, a)
+                    End Using
+                End If
             End If
         End Sub
 
@@ -184,9 +190,13 @@ Namespace AxVCF150
                     num(i, j) = cell IsNot Nothing AndAlso (cell.CellType = CellType.Numeric OrElse (cell.CellType = CellType.Formula AndAlso cell.CachedFormulaResultType = CellType.Numeric))
                     Dim ps As Integer = fm(i, j).PatternStyle
                     If ps = 1 Then
-                        g.FillRectangle(New SolidBrush(OleColor(fm(i, j).GetV("PatternFG"))), rc)
+                        Using br As New SolidBrush(OleColor(fm(i, j).GetV("PatternFG")))
+                            g.FillRectangle(br, rc)
+                        End Using
                     ElseIf ps > 1 Then
-                        g.FillRectangle(New HatchBrush(HatchStyle.Percent50, OleColor(fm(i, j).GetV("PatternFG")), OleColor(fm(i, j).GetV("PatternBG"))), rc)
+                        Using br As New HatchBrush(HatchStyle.Percent50, OleColor(fm(i, j).GetV("PatternFG")), OleColor(fm(i, j).GetV("PatternBG")))
+                            g.FillRectangle(br, rc)
+                        End Using
                     End If
                     If bGrid Then g.DrawRectangle(Pens.LightGray, rc.X, rc.Y, rc.Width, rc.Height)
                 Next
@@ -222,7 +232,10 @@ Namespace AxVCF150
                         Case Else : sf.Alignment = If(num(i, j), StringAlignment.Far, StringAlignment.Near)
                     End Select
                     rc.Inflate(-2 * sc, 0)
-                    g.DrawString(txt(i, j), fn, New SolidBrush(OleColor(f.GetV("FontColor"))), rc, sf)
+                    Using br As New SolidBrush(OleColor(f.GetV("FontColor")))
+                        g.DrawString(txt(i, j), fn, br, rc, sf)
+                    End Using
+                    sf.Dispose()
                 Next
             Next
             For i As Integer = 0 To n - 1
@@ -234,6 +247,7 @@ Namespace AxVCF150
                         If b > 0 Then
                             Dim p As New Pen(OleColor(fm(i, j).GetV("C" & s)), If(b = 2, 2, If(b = 5 Or b = 6, 3, 1)))
                             g.DrawLine(p, pts(s)(0), pts(s)(1), pts(s)(2), pts(s)(3))
+                            p.Dispose()
                         End If
                     Next
                 Next

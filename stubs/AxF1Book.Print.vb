@@ -63,6 +63,7 @@ Namespace AxVCF150
                                           Dim hf As New Font("Arial", 10 * fk)
                                           If PrintHeader <> "" Then e.Graphics.DrawString(PrintHeader, hf, Brushes.Black, New RectangleF(l, 0, w, t), sf)
                                           If PrintFooter <> "" Then e.Graphics.DrawString(PrintFooter, hf, Brushes.Black, New RectangleF(l, t + h, w, PrintBottomMargin * 100), sf)
+                                          hf.Dispose() : sf.Dispose()
                                           If idx < pages.Count Then DrawPage(e.Graphics, pages(idx), l, t, w, fk)
                                           idx += 1
                                           e.HasMorePages = idx < pages.Count
