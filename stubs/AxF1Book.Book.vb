@@ -1,5 +1,5 @@
 ' Stand-in for the ActiveX spreadsheet control AxVCF150.AxF1Book: the workbook behind one or more
-' controls (NPOI XSSF), read from the plain text template form (*.PTD) that notes/PTD-FORMAT.md pins.
+' controls (NPOI XSSF), read from the plain text template form (*.PTD) described in the README.
 Option Strict Off
 Option Explicit On
 
