@@ -1099,6 +1099,7 @@ LeaveNew:
         DefPrinter = prURL.DeviceName
         KeyValue = GetSetting(Get_sVersion(), "Preferences", "PrinterName", DefPrinter)
         VB6.ShowForm(frmPrinting, 1, Me)
+        frmPrinting.Dispose() ' as VB6's Unload: the next File > Print loads a new one
     End Sub
     Public Sub mnuPrintSetup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrintSetup.Click
         Call writeLogItem("mnuPrintSetup_Click", False)
@@ -1120,6 +1121,12 @@ LeaveNew:
             gbCANCEL = False
             gbDataChanged = True
             Call GetNumberMDIChildren()
+            ' The family's average is taken again over the children left.
+            Select Case gbScheduleType
+                Case 1 : setStatusBarPercent()
+                Case 2 : setOVStatusBarPercent()
+                Case 3 : setAHStatusBarPercent()
+            End Select
         End If
 Cancelling:
     End Sub
@@ -1194,6 +1201,7 @@ Cancelling:
     Private Sub mnuHolidays_Click()
         'To add Holiday mapping capability
         VB6.ShowForm(frmHolidays, 1, Me)
+        frmHolidays.Dispose() ' as VB6's Unload: the next opening loads a new one, without dates not applied
     End Sub
     ''' <summary>
     ''' Despite the name, this handles all three schedule types. It copies the active child's size

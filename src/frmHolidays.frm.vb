@@ -245,7 +245,7 @@ BypassError:
             ' Starts in the folder stored under Preferences/Def_Holiday_file, falling back to the
             ' support folder when no setting exists.
             .InitialDirectory = GetSetting(Get_sVersion(), "Preferences", "Def_Holiday_file", "C:\Program files\Alvotra\support\")
-            .ShowDialog()
+            If .ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         End With
 
         stmStr = ErrorToString(Err.Number)
@@ -417,7 +417,7 @@ Error_Renamed:
 					.FilterIndex = 2
                     .InitialDirectory = GetSetting(Get_sVersion(), "Preferences", "Def_Holiday_file", "C:\Program files\Alvotra\support\")
 
-                    .ShowDialog()
+                    If .ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Select
                 End With
 
                 stmStr = ErrorToString(Err.Number)

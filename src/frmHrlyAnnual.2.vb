@@ -165,6 +165,7 @@ Partial Friend Class frmHrlyAnnual
                 Me.Close()
 
                 MDIForm1.GetNumberMDIChildren()
+                If gbScheduleType = 3 Then setAHStatusBarPercent() ' the family's average over the children left
                 gbREMOVECHILD = False
 
             Case 1

@@ -142,6 +142,7 @@ Friend Class frmPTANNUALForm
                 Close()
 				gbREMOVECHILD = False
                 MDIForm1.GetNumberMDIChildren()
+                If gbScheduleType = 2 Then setOVStatusBarPercent() ' the family's average over the children left
 				
 			Case 1 'Clone from
 				' glNumChildren includes this child, so cloning needs at least two.

@@ -180,6 +180,7 @@ ResetBoxes:
                 gbDataChanged = True
                 Me.Close()
                 MDIForm1.GetNumberMDIChildren()
+                If gbScheduleType = 1 Then setStatusBarPercent() ' the family's average over the children left
                 gbREMOVECHILD = False
 
             Case 1

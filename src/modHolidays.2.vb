@@ -71,7 +71,7 @@ GetHols:
         Dim IGNORETOMORROWERROR As Boolean = False
 
         ' Row index i maps to grid row i + 3, with the defined name prefix set per row.
-        For i = 0 To 41
+        For i = 0 To 45
             Select Case i
                 Case 0
                     RefField = "N1"

@@ -237,7 +237,8 @@ End Function
             instartnum = instartnum + Len(sTemp2 & " Avg ParentingTime =")
         End If
 
-        instopnum = InStr(1, kscmdate, "%   -   " & Trim(gsOTHERNAME.Value))
+        ' Searched from the father's share on: an empty third-party name matches every separator.
+        instopnum = InStr(instartnum + 1, kscmdate, "%   -   " & Trim(gsOTHERNAME.Value))
         If instopnum <= 0 Then
             ' Without the following "%   -   " marker the value runs to the end of the text minus
             ' its last character.

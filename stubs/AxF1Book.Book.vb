@@ -389,7 +389,10 @@ Namespace AxVCF150
             If c Is Nothing Then Return ""
             Select Case c.CellType
                 Case CellType.Formula : Return "=" & c.CellFormula
-                Case CellType.Numeric : Return c.NumericCellValue.ToString(CultureInfo.InvariantCulture)
+                Case CellType.Numeric
+                    ' A date cell re-enters as the date typed, not as its serial number.
+                    If DateUtil.IsCellDateFormatted(c) Then Return DateTime.FromOADate(c.NumericCellValue).ToString("M/d/yyyy", CultureInfo.InvariantCulture)
+                    Return c.NumericCellValue.ToString(CultureInfo.InvariantCulture)
                 Case CellType.String : Return c.StringCellValue
                 Case CellType.Boolean : Return If(c.BooleanCellValue, "TRUE", "FALSE")
             End Select

@@ -409,6 +409,12 @@ Namespace AxVCF150
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If mBook IsNot Nothing Then mBook.Members.Remove(Me)
+            If disposing Then
+                For Each fn As Font In mFonts.Values
+                    fn.Dispose()
+                Next
+                mFonts.Clear()
+            End If
             MyBase.Dispose(disposing)
         End Sub
 

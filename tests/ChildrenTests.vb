@@ -73,9 +73,11 @@ Public Class ChildrenTests
                      Assert.Equal(2, CInt(m.colDocuments("child2form").Tag))
                      Assert.True(ModPTC.gbChild2Exist)
                      Assert.Equal(2S, ModPTC.glNumChildren)
-                     ' Anna's Remove button frees slot 1; the next child added takes it.
+                     ' Anna's Remove button frees slot 1 and leaves Ben's share; the next child added takes the slot.
+                     FirstEightHoursToFather(kids(0))
                      Using a = Answers(New Queue(Of String)({"Cleo"}))
                          kids(0).Command1(0).PerformClick()
+                         Assert.Equal("Mother Avg ParentingTime = 100%   -   Father Avg ParentingTime = 0%", m.StatusBar1.Text)
                          Assert.False(ModPTC.gbChild1Exist)
                          Assert.Equal(1S, ModPTC.glNumChildren)
                          Assert.Equal(1, m.colDocuments.Count)
@@ -84,11 +86,16 @@ Public Class ChildrenTests
                      Assert.Equal("Cleo", m.colDocuments("child1form").Text)
                      Assert.Equal(1, CInt(m.colDocuments("child1form").Tag))
                      Assert.Equal(2S, ModPTC.glNumChildren)
-                     ' F9 on each child in turn: the last one clears the family.
+                     ' Cleo 2/3 Mother, Ben all Mother: (2/3 + 1) / 2 = 83%.
+                     FirstEightHoursToFather(m.colDocuments("child1form"))
+                     Assert.Equal("Mother Avg ParentingTime = 83%   -   Father Avg ParentingTime = 17%", m.StatusBar1.Text)
+                     ' F9 on each child in turn: Ben's share alone is left on the status bar, then
+                     ' the last one clears the family.
                      Using a = Answers(New Queue(Of String))
                          For Each sName As String In {"Cleo", "Ben"}
                              m.MdiChildren.Single(Function(c) c.Text = sName).Activate()
                              m.mnuRemoveChild_Click(m.mnuRemoveChild, EventArgs.Empty)
+                             If sName = "Cleo" Then Assert.Equal("Mother Avg ParentingTime = 100%   -   Father Avg ParentingTime = 0%", m.StatusBar1.Text)
                          Next
                          Assert.Contains(a.Seen, Function(s) s.StartsWith("There are no children left"))
                      End Using

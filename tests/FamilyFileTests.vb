@@ -123,6 +123,8 @@ Public Class FamilyFileTests
                  Dim sDir As String = NewFolder()
                  Dim sFile As String = IO.Path.Combine(sDir, "hourly.PT8")
                  Dim m As MDIForm1 = OpenMain()
+                 ' The third-party name as the program starts with it: the 2-week kind sets none.
+                 ModPTC.gsOTHERNAME = New Microsoft.VisualBasic.Compatibility.VB6.FixedLengthString(30)
                  Try
                      Using a = Answers(m, 0, New Queue(Of String())({New String() {"Anna", BornYearsAgo(10)}, New String() {"Ben", BornYearsAgo(2)}}), New Queue(Of String)({sFile, sFile}))
                          m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
@@ -144,6 +146,8 @@ Public Class FamilyFileTests
                          m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
                          Assert.True(IO.File.Exists(sFile))
                          Assert.False(ModPTC.gbDataChanged)
+                         ' The shares handed on to the child-support calculator.
+                         Assert.Equal({"""AVGPERCENTMOM"",""75""", """AVGPERCENTDAD"","" 25"""}, IO.File.ReadAllLines(sFile).Where(Function(l) l.StartsWith("""AVGPERCENT")))
                          m.mnuOpen_Click(m.mnuOpen, EventArgs.Empty)
 
                          Dim kids2 = m.MdiChildren.Cast(Of frmPTMainForm)().OrderBy(Function(k) CInt(k.Tag)).ToArray()
@@ -152,6 +156,75 @@ Public Class FamilyFileTests
                          Assert.Equal(1S, ModPTC.gbScheduleType)
                          Assert.Equal(before, kids2.Select(Function(k) k.Text & "/" & k.Combo1.SelectedIndex & "/" & HourlyCells(k)).ToArray())
                          Assert.Equal(SHARES, m.StatusBar1.Text)
+                         Assert.Contains(sFile, m.Text)
+                     End Using
+                 Finally
+                     CloseAll()
+                     ForgetSettings()
+                     IO.Directory.Delete(sDir, True)
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OvernightFamilyComesBackWithLabelsTimesAndNotes()
+        OnUi(Sub()
+                 Dim sDir As String = NewFolder()
+                 Dim sFile As String = IO.Path.Combine(sDir, "overnight.PT8")
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Using a = Answers(m, 1, New Queue(Of String())({New String() {"Cara"}, New String() {"Dan"}}), New Queue(Of String)({sFile, sFile}))
+                         m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
+                         m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
+                         Dim kids = m.MdiChildren.Cast(Of frmPTANNUALForm)().OrderBy(Function(k) CInt(k.Tag)).ToArray()
+                         ' Cara: the first quarter (the three months shown, up to six weeks each) to
+                         ' Mother from the right-click menu.
+                         kids(0).Activate()
+                         kids(0).DisplayF1Book.SetSelection(7, 2, 20, 24)
+                         kids(0).ContextMenuStrip1.Items(1).PerformClick()    ' All to Mom
+                         ' Dan, in January's second week (day numbers in row 9, labels in row 10): Monday
+                         ' clicked once (Father to Mother), Tuesday twice (to Third Party), and in Note
+                         ' Mode an exchange time and a note on Wednesday.
+                         kids(1).Activate()
+                         Dim days = {3, 4, 5}.Select(Function(c) CInt(kids(1).F1Book1.TextSRC(2, 9, c))).ToArray()
+                         ClickCell(kids(1).DisplayF1Book, 10, 3)
+                         ClickCell(kids(1).DisplayF1Book, 10, 4)
+                         ClickCell(kids(1).DisplayF1Book, 10, 4)
+                         kids(1).ckNoteMode.CheckState = CheckState.Checked
+                         ClickCell(kids(1).DisplayF1Book, 10, 5)
+                         kids(1).gtdTransferTime.Text = "3:00 PM"
+                         kids(1).txtNote.Text = "Exchange at school"
+                         kids(1).cmdSaveNote.PerformClick()
+                         kids(1).ckNoteMode.CheckState = CheckState.Unchecked
+
+                         Dim sYear As String = OVModule.getCurrentYear()
+                         Dim labels(12, 31) As String
+                         Dim notes(12, 31) As ModPTC.ChildNoteArray
+                         OVModule.GetOVChildDataArray(kids(1).F1Book1, labels, notes)
+                         Assert.Equal({"M", "G", "F"}, days.Select(Function(d) labels(1, d)).ToArray())
+                         Assert.Equal("Exchange at school", notes(1, days(2)).NoteText)
+                         Assert.True(IsDate(notes(1, days(2)).TransferTime))
+                         ' Of the 2 x n nights of the year: Mother has q (Cara's first quarter) + 1,
+                         ' Third Party 1, Father the rest. For 2026: 91 / 730 = 12%, 638 / 730 = 87%, 1%.
+                         Dim n As Integer = DateDiff(DateInterval.Day, DateSerial(CInt(sYear), 1, 1), DateSerial(CInt(sYear) + 1, 1, 1))
+                         Dim q As Integer = DateDiff(DateInterval.Day, DateSerial(CInt(sYear), 1, 1), DateSerial(CInt(sYear), 4, 1))
+                         Dim iMom As Integer = Math.Round((q + 1) / (2 * n) * 100)
+                         Dim iDad As Integer = Math.Round((2 * n - q - 2) / (2 * n) * 100)
+                         Dim sShares As String = "Mother Avg ParentingTime = " & iMom & "%   -   Father Avg ParentingTime = " & iDad & "%   -   Third Party Avg ParentingTime = " & (100 - iMom - iDad) & "%"
+                         Assert.Equal(sShares, m.StatusBar1.Text)
+                         Dim before = kids.Select(Function(k) k.Text & "/" & OvernightDays(k)).ToArray()
+
+                         m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
+                         Assert.True(IO.File.Exists(sFile))
+                         m.mnuOpen_Click(m.mnuOpen, EventArgs.Empty)
+
+                         Dim kids2 = m.MdiChildren.Cast(Of frmPTANNUALForm)().OrderBy(Function(k) CInt(k.Tag)).ToArray()
+                         Assert.Equal(2, kids2.Length)
+                         Assert.DoesNotContain(kids(0), kids2)
+                         Assert.Equal(2S, ModPTC.gbScheduleType)
+                         Assert.Equal(sYear, OVModule.getCurrentYear())
+                         Assert.Equal(before, kids2.Select(Function(k) k.Text & "/" & OvernightDays(k)).ToArray())
+                         Assert.Equal(sShares, m.StatusBar1.Text)
                          Assert.Contains(sFile, m.Text)
                      End Using
                  Finally
@@ -172,15 +245,15 @@ Public Class FamilyFileTests
                      Using a = Answers(m, 2, New Queue(Of String())({New String() {"Cy", BornYearsAgo(14)}}), New Queue(Of String)({sFile, sFile}))
                          m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
                          Dim cy As frmHrlyAnnual = m.MdiChildren.Cast(Of frmHrlyAnnual)().Single()
-                         ' Fortnight 1 whole to Father (336 hours), and in fortnight 2 the first
-                         ' 12 hours of the 14 days (168): 504 of 52 x 168 = 8736 hours, 5.8% -> 6%.
+                         ' Fortnight 1 (weeks 1-2) whole to Father: 336 of 52 x 168 = 8736 hours, 3.8% -> 4%.
+                         ' The other 25 fortnights stay Mother's, so a fortnight read back into the
+                         ' wrong place shows.
                          cy.DisplayF1Book.SetSelection(7, 3, 30, 16)
                          cy.ContextMenuStrip1.Items(2).PerformClick()    ' All to Father
-                         cy.Command2(2).PerformClick()
-                         cy.DisplayF1Book.SetSelection(7, 3, 18, 16)
-                         cy.ContextMenuStrip1.Items(2).PerformClick()
-                         Const SHARES As String = "Mother Avg ParentingTime = 94%   -   Father Avg ParentingTime = 6%"
+                         Const SHARES As String = "Mother Avg ParentingTime = 96%   -   Father Avg ParentingTime = 4%"
                          Assert.Equal(SHARES, m.StatusBar1.Text)
+                         Assert.Equal("F", cy.F1Book1.TextSRC(1, ModPTC.GetHAArrayUpperLeftCell(1S) + 23, 15))
+                         Assert.Equal("M", cy.F1Book1.TextSRC(1, ModPTC.GetHAArrayUpperLeftCell(2S), 2))
                          Dim before As String = cy.Text & "/" & cy.Combo1.SelectedIndex & "/" & cy.sftmStDate.TextDisplay & "/" & FortnightCells(cy)
                          Assert.Equal(3, cy.Combo1.SelectedIndex)
 
@@ -249,9 +322,43 @@ Public Class FamilyFileTests
              End Sub)
     End Sub
 
+    ' Sub Main opens a family file named on the command line through OpenPTfile, before any
+    ' family is made. The file is written by hand: Anna, whose first 8 hours of the 14 days are
+    ' Father's (Mother 224 of 336 hours, 67%).
+    <Fact>
+    Public Sub FamilyFileNamedOnTheCommandLineOpensAtStart()
+        OnUi(Sub()
+                 Dim sDir As String = NewFolder()
+                 Dim sFile As String = IO.Path.Combine(sDir, "start.PT8")
+                 Dim cells = From r In Enumerable.Range(0, 24) From c In Enumerable.Range(0, 14) Select """CHILD1""," & r & "," & c & If(r < 8, ",""F""", ",""M""")
+                 IO.File.WriteAllLines(sFile, {"""VERSION"",""1.0.0""", """SCHEDULETYPE"",1", """MOTHERLABEL"",""M""", """FATHERLABEL"",""F""",
+                                               """MOTHERNAME"",""Mother""", """FATHERNAME"",""Father""", """CHILD1NAME"",""Anna""", """CHILD1AGE"",2"}.Concat(cells))
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     ForgetSettings()
+                     Using a = Answers(m, 0, New Queue(Of String()), New Queue(Of String))
+                         ModPTC.OpenPTfile(sFile)
+                         Assert.Empty(a.Seen)
+                     End Using
+                     Dim anna As frmPTMainForm = m.MdiChildren.Single()
+                     Assert.Equal("Anna", anna.Text)
+                     Assert.Equal("7-12", anna.Combo1.Text)
+                     Assert.Equal({"F", "M"}, {anna.DisplayF1Book.TextRC(14, 16), anna.DisplayF1Book.TextRC(15, 3)})
+                     Assert.Equal("Mother Avg ParentingTime = 67%   -   Father Avg ParentingTime = 33%", m.StatusBar1.Text)
+                     Assert.Equal(sFile, GetSetting(ModPTC.Get_sVersion(), "FILELIST", "Currentfile"))
+                     Assert.Contains(sFile, m.Text)
+                 Finally
+                     CloseAll()
+                     ForgetSettings()
+                     IO.Directory.Delete(sDir, True)
+                 End Try
+             End Sub)
+    End Sub
+
     ' Timer1 ticks with auto-save on: a changed family is written again to its file. Off, or with
     ' a family never saved, nothing is written.
     <Theory>
+    <InlineData("1", True, True)>
     <InlineData("0", True, False)>
     <InlineData("1", False, False)>
     Public Sub AutoSaveRewritesAChangedFamily(ByVal sAutoSave As String, ByVal bSavedBefore As Boolean, ByVal bWritten As Boolean)

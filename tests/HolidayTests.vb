@@ -54,9 +54,11 @@ Public Class HolidayTests
     End Sub
 
     ' The toolbar's Holidays button, Yes to showing the open family's holidays; once the window is
-    ' filled, work runs on it (posted, so the dialogs its clicks open are answered: a file dialog gets
-    ' sFile typed into its name box, a message box OK). The window is closed after work if still open.
-    Private Shared Function OpenHolidays(ByVal m As MDIForm1, ByVal work As Action(Of frmHolidays), Optional ByVal sFile As String = "") As List(Of String)
+    ' filled, work runs on it (posted, so the dialogs its clicks open are answered: each file dialog
+    ' gets the next of sFiles typed into its name box, or Cancel for Nothing; a message box OK).
+    ' The window is closed after work if still open.
+    Private Shared Function OpenHolidays(ByVal m As MDIForm1, ByVal work As Action(Of frmHolidays), ByVal ParamArray sFiles() As String) As List(Of String)
+        Dim qFiles As New Queue(Of String)(sFiles)
         Dim bAsked As Boolean = False
         Dim bStarted As Boolean = False
         Dim failure As Exception = Nothing
@@ -79,8 +81,13 @@ Public Class HolidayTests
                                                                 End Sub)
                                               End If
                                           ElseIf f.GetType().Name = "DialogForm" Then    ' Mono's open/save file dialog
-                                              Descend(f).OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
-                                              Descend(f).OfType(Of Button)().Single(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                              Dim sFile As String = qFiles.Dequeue()
+                                              If sFile Is Nothing Then
+                                                  Descend(f).OfType(Of Button)().Single(Function(b) b.Text = "Cancel").PerformClick()
+                                              Else
+                                                  Descend(f).OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
+                                                  Descend(f).OfType(Of Button)().Single(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                              End If
                                           Else
                                               Return DialogResult.OK
                                           End If
@@ -107,12 +114,12 @@ Public Class HolidayTests
         Return s
     End Function
 
-    ' User-defined row 0 included, with its name and dates.
-    Private Shared Sub EnterUserHoliday(ByVal h As frmHolidays, ByVal sStart As String, ByVal sEnd As String)
-        h.chkUDInclude(0).CheckState = CheckState.Checked
-        h.txtUDHolName(0).Text = "Camp week"
-        h.gtUDStartDate(0).Text = sStart
-        h.gtUDEndDate(0).Text = sEnd
+    ' User-defined row i (U1 for 0) included, with its name and dates.
+    Private Shared Sub EnterUserHoliday(ByVal h As frmHolidays, ByVal sStart As String, ByVal sEnd As String, Optional ByVal i As Short = 0)
+        h.chkUDInclude(i).CheckState = CheckState.Checked
+        h.txtUDHolName(i).Text = "Camp week"
+        h.gtUDStartDate(i).Text = sStart
+        h.gtUDEndDate(i).Text = sEnd
     End Sub
 
     <Fact>
@@ -229,6 +236,77 @@ Public Class HolidayTests
                      Assert.Equal("", anna.F1Book1.TextSRC(5, 37, 3))
                  Finally
                      CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApplyReachesTheLastUserDefinedRow()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     NewOvernightFamily(m, "Anna")
+                     Dim iYear As Integer = CInt(OVModule.getCurrentYear())
+                     OpenHolidays(m, Sub(h)
+                                         EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear, 11)    ' U12
+                                         h.Command1(1).PerformClick()    ' Apply
+                                     End Sub)
+                     Dim anna As frmPTANNUALForm = m.colDocuments("child1form")
+                     Assert.Equal(" 13=99FFFF 14=996666 15=996666 16=996666 17=99FFFF", JulyColours(anna, iYear))
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AppliedDatesComeBackAndDatesNotAppliedAreGoneOnTheNextOpening()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     NewOvernightFamily(m, "Anna")
+                     Dim iYear As Integer = CInt(OVModule.getCurrentYear())
+                     OpenHolidays(m, Sub(h)
+                                         EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear, 11)    ' U12
+                                         h.Command1(1).PerformClick()    ' Apply
+                                         EnterUserHoliday(h, "8/14/" & iYear, "8/16/" & iYear)        ' U1, then Close
+                                     End Sub)
+                     Dim sShown As String = ""
+                     OpenHolidays(m, Sub(h) sShown = String.Join(";", h.txtUDHolName(0).Text, h.gtUDStartDate(0).Text, h.gtUDEndDate(0).Text, h.chkUDInclude(0).CheckState,
+                                                                 h.txtUDHolName(11).Text, h.gtUDStartDate(11).Text, h.gtUDEndDate(11).Text, h.chkUDInclude(11).CheckState))
+                     Assert.Equal(";;;Unchecked;Camp week;" & CStr(DateSerial(iYear, 7, 14)) & ";" & CStr(DateSerial(iYear, 7, 16)) & ";Checked", sShown)
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CancelInTheFileDialogsLeavesWithoutSavingOrOpening()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Dim sDir As String = Path.Combine(Path.GetTempPath(), "hol" & Guid.NewGuid().ToString("N"))
+                 Directory.CreateDirectory(sDir)
+                 Dim sFile As String = Path.Combine(sDir, "camp.bhf")
+                 Try
+                     NewOvernightFamily(m, "Anna")
+                     Dim sAfterSave As String = "", sAfterOpen As String = ""
+                     OpenHolidays(m, Sub(h)
+                                         EnterUserHoliday(h, "7/14/2025", "7/16/2025")
+                                         h.Command1(2).PerformClick()              ' Save Holiday File... to sFile
+                                         h.txtUDHolName(0).Text = "Ski trip"
+                                         h.Command1(2).PerformClick()              ' Save Holiday File..., Cancel
+                                         sAfterSave = File.ReadAllLines(sFile).Single(Function(l) l.StartsWith("U,1,"))
+                                         h.cmdGetHolidayFName(3).PerformClick()    ' Open Holiday File... sFile
+                                         h.txtUDHolName(0).Text = "Lake trip"
+                                         h.cmdGetHolidayFName(3).PerformClick()    ' Open Holiday File..., Cancel
+                                         sAfterOpen = h.txtUDHolName(0).Text
+                                     End Sub, sFile, Nothing, sFile, Nothing)
+                     Assert.Equal("U,1,Camp week,7/14/2025,7/16/2025,1", sAfterSave)
+                     Assert.Equal("Lake trip", sAfterOpen)
+                 Finally
+                     CloseAll()
+                     Directory.Delete(sDir, True)
                  End Try
              End Sub)
     End Sub

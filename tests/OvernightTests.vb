@@ -2,7 +2,8 @@ Imports PT.My
 
 ''' <summary>
 ''' Issue 5: the overnight (annual) schedule: a new family and its calendar, a click on a day and the
-''' shares, and the rules they rest on (leap years, the year's day list).
+''' shares, Children > Change Year, templates created and applied, and the rules they rest on (leap
+''' years, the year's day list, the range of years Change Year takes).
 ''' </summary>
 Public Class OvernightTests
 
@@ -145,4 +146,178 @@ Public Class OvernightTests
                  End Try
              End Sub)
     End Sub
+
+    ' Children > Change Year: the year typed in the InputBox (each InputBox answered with the next of
+    ' sTyped, Nothing leaving the year it shows, or Cancel when none is left), confirm answered with
+    ' the confirmation; every other message box OK. Returns what was asked: "?" for an InputBox, else
+    ' the message box's text. The InputBox must be answered with its OK button: closed with OK it gives
+    ' back the year it shows, "The year didn't change" follows and the InputBox comes again, endlessly.
+    ' The progress windows are not modal and need no answer.
+    Private Shared Function ChangeYear(ByVal m As MDIForm1, ByVal confirm As DialogResult, ByVal ParamArray sTyped() As String) As List(Of String)
+        Dim typed As New Queue(Of String)(sTyped)
+        Dim handled As New HashSet(Of Form)
+        Dim asked As New List(Of String)
+        Using a As New DialogAnswerer(Function(f, s)
+                                          If handled.Contains(f) Then Return DialogResult.None
+                                          handled.Add(f)
+                                          asked.Add(If(f.Text = "Change Year", "?", s))
+                                          If f.Text = "Change Year" Then
+                                              If typed.Count = 0 Then Return DialogResult.Cancel
+                                              Dim sYear As String = typed.Dequeue()
+                                              If sYear IsNot Nothing Then f.Controls.OfType(Of TextBox)().Single().Text = sYear
+                                              f.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+                                              Return DialogResult.None
+                                          End If
+                                          If s.StartsWith("This action will reset") Then Return confirm
+                                          Return DialogResult.OK
+                                      End Function)
+            m.mnuchangeYear_Click(m.mnuchangeYear, EventArgs.Empty)
+        End Using
+        Return asked
+    End Function
+
+    Private Const sConfirm As String = "This action will reset all Notes and Exchange Times to blank." & vbCrLf & "Do you want to continue?"
+
+    ' The value of a one-cell defined name (a holiday date) as a date.
+    Private Shared Function NamedDate(ByVal child As frmPTANNUALForm, ByVal sName As String) As Date
+        child.F1Book1.Selection = sName
+        Return Date.FromOADate(child.F1Book1.Number)
+    End Function
+
+    <Fact>
+    Public Sub ChangeYearRedrawsTheCalendarKeepsTheNightsByDateAndClearsNotesAndTimes()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Dim anna As frmPTANNUALForm = NewFamily(m, "Anna")(0)
+                     Dim iCol1 As Integer = 2 + DateSerial(Year(Now), 1, 1).DayOfWeek
+                     ClickCell(anna, 8, iCol1) ' 1 January to the mother
+                     anna.F1Book1.set_TextSRC(8, 8, iCol1, "9:00 AM") ' its exchange time and note
+                     anna.F1Book1.set_TextSRC(9, 8, iCol1, "school trip")
+                     anna.txtNote.Text = "school trip"
+                     Assert.Equal({"?", sConfirm}, ChangeYear(m, DialogResult.Yes, "2025"))
+                     ' 2025: shown on sheet 1; 1 January a Wednesday (column 5), the Tuesday before it empty;
+                     ' 31 December a Wednesday too, in December's block (row 57, column 17): its fifth week,
+                     ' row 57 + 9, column 17 + 4.
+                     Assert.Equal("2025", anna.F1Book1.TextSRC(1, 18, 3))
+                     Assert.Equal("", anna.F1Book1.TextSRC(2, 7, 4))
+                     Assert.Equal("1", anna.F1Book1.TextSRC(2, 7, 5))
+                     Assert.Equal("31", anna.F1Book1.TextSRC(2, 66, 21))
+                     ' The mother's night stays on 1 January: 364 to the father, 1 to the mother.
+                     Assert.Equal("M", anna.F1Book1.TextSRC(2, 8, 5))
+                     Assert.Equal("364/1/0", Nights(anna))
+                     Assert.Equal("", anna.F1Book1.TextSRC(8, 8, iCol1))
+                     Assert.Equal("", anna.F1Book1.TextSRC(9, 8, iCol1))
+                     Assert.Equal("", anna.txtNote.Text)
+                     ' Jewish holidays of 2025: Passover (15 Nisan 5785) 13 April, Yom Kippur (10 Tishrei
+                     ' 5786) 2 October.
+                     Assert.Equal(#4/13/2025#, NamedDate(anna, "J5START"))
+                     Assert.Equal(#10/2/2025#, NamedDate(anna, "J3START"))
+                     Assert.Equal(#3/30/2025#, NamedDate(anna, "I2START"))
+                     Assert.Equal(#6/7/2025#, NamedDate(anna, "I1START"))
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    ' Change Year takes 1950 to 2075 and asks to confirm (answered No here: nothing changes); a year
+    ' out of that range, not a number, or the year shown is refused and asked again (answered Cancel).
+    <Theory>
+    <InlineData("1949", "Invalid year. Please retry or cancel.")>
+    <InlineData("1950", Nothing)>
+    <InlineData("2075", Nothing)>
+    <InlineData("2076", "Invalid year. Please retry or cancel.")>
+    <InlineData("20x5", "Invalid year. Please retry or cancel.")>
+    <InlineData(Nothing, "The year didn't change." & vbCrLf & "Re-enter a different year or cancel")>
+    Public Sub ChangeYearTakes1950To2075AndAsksAgainOtherwise(ByVal sTyped As String, ByVal sRefusal As String)
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Dim anna As frmPTANNUALForm = NewFamily(m, "Anna")(0)
+                     Dim asked As List(Of String) = ChangeYear(m, DialogResult.No, sTyped)
+                     Assert.Equal(If(sRefusal Is Nothing, {"?", sConfirm}, {"?", sRefusal, "?"}), asked)
+                     Assert.Equal(CStr(Year(Now)), anna.F1Book1.TextSRC(1, 18, 3))
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TemplateCreatedFromOneChildAndAppliedToAnotherGivesTheSameNights()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Const sName As String = "Overnight test pattern"
+                 Dim sFile As String = EVTADOREgSettings.GetAppPath() & sName & ".bpt"
+                 Try
+                     Dim kids() As frmPTANNUALForm = NewFamily(m, "Anna", "Ben")
+                     Dim anna As frmPTANNUALForm = kids(0), ben As frmPTANNUALForm = kids(1)
+                     Dim iYear As Integer = Year(Now)
+                     Dim iDays As Integer = If(Date.IsLeapYear(iYear), 366, 365)
+                     ' Anna: 1 January (first, part week) and the whole second week of January to the mother,
+                     ' that week's Wednesday on to the third party; 31 December (last, part week) to the
+                     ' third party: December's block at row 57, column 17, its week w from 0 on row
+                     ' 58 + 2w, the label under it.
+                     anna.Activate()
+                     ClickCell(anna, 8, 2 + DateSerial(iYear, 1, 1).DayOfWeek)
+                     For c As Integer = 2 To 8
+                         ClickCell(anna, 10, c)
+                     Next
+                     ClickCell(anna, 10, 5)
+                     Dim iWeek As Integer = (DateSerial(iYear, 12, 1).DayOfWeek + 30) \ 7
+                     anna.F1Book1.set_TextSRC(2, 59 + 2 * iWeek, 18 + DateSerial(iYear, 12, 31).DayOfWeek, "G")
+                     Assert.Equal((iDays - 9) & "/7/2", Nights(anna))
+                     ' Templates > "Create Template from curent Child's calendar", named in the InputBox.
+                     Dim handled As New HashSet(Of Form)
+                     Using a As New DialogAnswerer(Function(f, s)
+                                                       If handled.Contains(f) Then Return DialogResult.None
+                                                       handled.Add(f)
+                                                       If TypeOf f Is frmApplyTemplate Then
+                                                           Dim t As frmApplyTemplate = f
+                                                           t.BeginInvoke(Sub() t._Command1_2.PerformClick())
+                                                       ElseIf f.Text = "Create Template" Then
+                                                           f.Controls.OfType(Of TextBox)().Single().Text = sName
+                                                           f.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+                                                       Else
+                                                           Return DialogResult.OK
+                                                       End If
+                                                       Return DialogResult.None
+                                                   End Function)
+                         anna._Command1_3.PerformClick()
+                         Assert.Equal({"frmApplyTemplate", "Create Template"}, handled.Select(Function(f) If(TypeOf f Is frmApplyTemplate, f.GetType().Name, f.Text)).ToArray())
+                     End Using
+                     Assert.True(IO.File.Exists(sFile))
+                     ' Ben (all father): Templates, the template chosen from the list, OK; "No" to setting
+                     ' the exchange times.
+                     ben.Activate()
+                     Dim asked As New List(Of String)
+                     Using a As New DialogAnswerer(Function(f, s)
+                                                       If handled.Contains(f) Then Return DialogResult.None
+                                                       handled.Add(f)
+                                                       asked.Add(s)
+                                                       If TypeOf f Is frmApplyTemplate Then
+                                                           Dim t As frmApplyTemplate = f
+                                                           t.Combo1.SelectedIndex = t.Combo1.Items.IndexOf(sName)
+                                                           t.BeginInvoke(Sub() t._Command1_0.PerformClick())
+                                                           Return DialogResult.None
+                                                       End If
+                                                       Return DialogResult.No
+                                                   End Function)
+                         ben._Command1_3.PerformClick()
+                     End Using
+                     Assert.Equal({"frmApplyTemplate", "Do you wish to set the Exchange times using the default settings?" & vbCrLf & "This only proceeds if you have set the defaults."}, asked)
+                     Assert.Equal((iDays - 9) & "/7/2", Nights(ben))
+                     For r As Integer = 6 To 74
+                         For c As Integer = 1 To 24
+                             Assert.Equal(anna.F1Book1.TextSRC(2, r, c), ben.F1Book1.TextSRC(2, r, c))
+                         Next
+                     Next
+                 Finally
+                     CloseAll()
+                     If IO.File.Exists(sFile) Then IO.File.Delete(sFile)
+                 End Try
+             End Sub)
+    End Sub
+
 End Class

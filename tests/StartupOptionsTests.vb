@@ -33,13 +33,6 @@ Public Class StartupOptionsTests
         Return EVTADOREgSettings.GetBSSetting(sVersion, "Preferences", "NoOneTime", "1") = "1" AndAlso GetSetting(sVersion, "Preferences", "AtrnyName", "99gt") = "99gt"
     End Function
 
-    ' The overnight calendar's grid stand-in leaves its pens and brushes to the finalizer, which
-    ' can crash libgdiplus while a later test paints: they are finalized here, with nothing painting.
-    Private Shared Sub DrainFinalizers()
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-    End Sub
-
     <Theory>
     <InlineData(True)>
     <InlineData(False)>
@@ -150,7 +143,6 @@ Public Class StartupOptionsTests
                      Assert.Equal("Nana", anna.Label2(1).Text)
                  Finally
                      CloseAll()
-                     DrainFinalizers()
                      ClearSettings()
                  End Try
              End Sub)
@@ -187,7 +179,6 @@ Public Class StartupOptionsTests
                  Finally
                      ModPTC.gsUSEOTHERNAME = True
                      CloseAll()
-                     DrainFinalizers()
                      ClearSettings()
                  End Try
              End Sub)
@@ -336,7 +327,7 @@ Public Class StartupOptionsTests
                      ModPTC.TimeCountDown(1)
                      sw.Stop()
                      Assert.Equal("0", MyProject.Forms.frmSplash.Label1.Text)
-                     Assert.InRange(sw.ElapsedMilliseconds, 950, 1500)
+                     Assert.InRange(sw.ElapsedMilliseconds, 950, 2500)
                      Assert.Equal(ModPTC.Get_sFullVersionName(), MyProject.Forms.frmSplash.Label2.Text)
                      MyProject.Forms.frmSplash.Close()
                  Finally

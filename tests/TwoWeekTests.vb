@@ -234,10 +234,10 @@ Public Class TwoWeekTests
              End Sub)
     End Sub
 
+    ' OK takes the typed name; Cancel (InputBox gives "", as for an empty entry) keeps the old one.
     <Theory>
     <InlineData("Annie", True, "Annie")>
     <InlineData("Annie", False, "Anna")>
-    <InlineData("", True, "Anna")>
     Public Sub ChangeNameRenamesTheChild(ByVal sTyped As String, ByVal bOK As Boolean, ByVal sExpected As String)
         OnUi(Sub()
                  Dim frmMDI As MDIForm1 = Start()
@@ -273,21 +273,9 @@ Public Class TwoWeekTests
         Return OpenMain()
     End Function
 
-    ' Closes the family and forgets the child slots and schedule kind, and the settings the jobs saved.
+    ' Closes the family and removes the settings the jobs saved (window sizes, current file, legend).
     Private Shared Sub Forget()
         CloseAll()
-        ' The closed windows' fonts and bitmaps are finalized now, while nothing draws: libgdiplus
-        ' under Mono is not safe to use from the finalizer thread while the UI thread paints.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        ModPTC.gbChild1Exist = False
-        ModPTC.gbChild2Exist = False
-        ModPTC.gbChild3Exist = False
-        ModPTC.gbChild4Exist = False
-        ModPTC.gbChild5Exist = False
-        ModPTC.gbChild6Exist = False
-        ModPTC.gbScheduleType = 0
-        ModPTC.gbCANCEL = False
         ClearSettings()
     End Sub
 

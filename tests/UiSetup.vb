@@ -65,6 +65,10 @@ Friend Module UiSetup
             f.Dispose()
         Next
         MyProject.Forms.MDIForm1 = Nothing
+        ' What the closed windows leave to the finalizer is freed now, while nothing paints:
+        ' libgdiplus under Mono is not safe from the finalizer thread while the UI thread draws.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         ModPTC.glNumChildren = 0
         ModPTC.gbDataChanged = False
         ModPTC.gbCANCEL = False
