@@ -241,26 +241,7 @@ Public Class HolidayTests
     End Sub
 
     <Fact>
-    Public Sub ApplyReachesTheLastUserDefinedRow()
-        OnUi(Sub()
-                 Dim m As MDIForm1 = OpenMain()
-                 Try
-                     NewOvernightFamily(m, "Anna")
-                     Dim iYear As Integer = CInt(OVModule.getCurrentYear())
-                     OpenHolidays(m, Sub(h)
-                                         EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear, 11)    ' U12
-                                         h.Command1(1).PerformClick()    ' Apply
-                                     End Sub)
-                     Dim anna As frmPTANNUALForm = m.colDocuments("child1form")
-                     Assert.Equal(" 13=99FFFF 14=996666 15=996666 16=996666 17=99FFFF", JulyColours(anna, iYear))
-                 Finally
-                     CloseAll()
-                 End Try
-             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub AppliedDatesComeBackAndDatesNotAppliedAreGoneOnTheNextOpening()
+    Public Sub LastUserDefinedRowIsAppliedAndShownAgainAndDatesNotAppliedAreGone()
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
@@ -271,6 +252,8 @@ Public Class HolidayTests
                                          h.Command1(1).PerformClick()    ' Apply
                                          EnterUserHoliday(h, "8/14/" & iYear, "8/16/" & iYear)        ' U1, then Close
                                      End Sub)
+                     Dim anna As frmPTANNUALForm = m.colDocuments("child1form")
+                     Assert.Equal(" 13=99FFFF 14=996666 15=996666 16=996666 17=99FFFF", JulyColours(anna, iYear))
                      Dim sShown As String = ""
                      OpenHolidays(m, Sub(h) sShown = String.Join(";", h.txtUDHolName(0).Text, h.gtUDStartDate(0).Text, h.gtUDEndDate(0).Text, h.chkUDInclude(0).CheckState,
                                                                  h.txtUDHolName(11).Text, h.gtUDStartDate(11).Text, h.gtUDEndDate(11).Text, h.chkUDInclude(11).CheckState))
