@@ -246,6 +246,7 @@ ChangeYear:
                 ' Holidays are applied to all forms together only after every form has its new
                 ' year.
                 Call SetHolidaysOnAllChildForms(False)
+                setOVStatusBarPercent() ' the averages, in place of the holiday progress text
                 System.Windows.Forms.Application.DoEvents()
             Else        'out of range
                 MsgBox("Invalid year. Please retry or cancel.", MsgBoxStyle.Exclamation, "Invalid year")
@@ -310,7 +311,10 @@ BadChangeYear:
         Dim i As Integer
         Call writeLogItem("mnuEnlargeAll_Click", False)
 
-        ' Cascade places every form first; the loop below then changes sizes only.
+        ' Cascade places every form first; the loop below then changes sizes only. Two passes, as in
+        ' mnuCascade_Click: under Mono one pass loses the heights and leaves every form at 0,0.
+        Me.LayoutMdi(MdiLayout.Cascade)
+        System.Windows.Forms.Application.DoEvents()
         Me.LayoutMdi(MdiLayout.Cascade)
         System.Windows.Forms.Application.DoEvents()
         Select Case gbScheduleType
@@ -322,8 +326,7 @@ BadChangeYear:
                         ' Each form becomes the main window size less 800 twips across and 1600
                         ' down. E.g. a 776-pixel (11640-twip) wide window gives 10840 twips, about
                         ' 723 pixels.
-                        oPTform.Width = VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800)
-                        oPTform.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600)
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800), VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600))
 
                     End If
                 Next
@@ -331,8 +334,7 @@ BadChangeYear:
                 Dim oPTform As frmPTANNUALForm
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800)
-                        oPTform.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600)
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800), VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600))
 
                     End If
                 Next
@@ -340,8 +342,7 @@ BadChangeYear:
                 Dim oPTform As frmHrlyAnnual
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800)
-                        oPTform.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600)
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Me.Width) - 800), VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Me.Height) - 1600))
 
                     End If
                 Next
@@ -572,14 +573,14 @@ FastSwitchDone:
             End If
         End If
     End Sub
-    ''' <summary>
-    ''' glNumChildren becomes the larger of colDocuments.Count and the open MDI child count, e.g. 3
-    ''' and 2 give 3.
-    ''' </summary>
     Private Sub StatusBar1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StatusBar1.TextChanged
         ' The code writes the StatusStrip's own Text, which it does not paint; its one panel shows it.
         _StatusBar1_Panel1.Text = StatusBar1.Text
     End Sub
+    ''' <summary>
+    ''' glNumChildren becomes the larger of colDocuments.Count and the open MDI child count, e.g. 3
+    ''' and 2 give 3.
+    ''' </summary>
     Public Sub GetNumberMDIChildren()
         If colDocuments.Count > MdiChildren.Length Then
             glNumChildren = colDocuments.Count
@@ -762,6 +763,13 @@ nextsave:
                 Next
         End Select
 
+        ' Under Mono a child's Resize handler runs DoEvents before the X server has the new size and
+        ' so puts back the size of the change before: of a width and a height set one after the other
+        ' the height was lost, each form stayed too high for the cascade to stagger and all went to
+        ' 0,0. The second pass, the widths already right, sets the heights and places; sizes are put
+        ' back in one step.
+        Me.LayoutMdi(MdiLayout.Cascade)
+        System.Windows.Forms.Application.DoEvents()
         Me.LayoutMdi(MdiLayout.Cascade)
         System.Windows.Forms.Application.DoEvents()
         Select Case gbScheduleType
@@ -770,8 +778,7 @@ nextsave:
                 'restore widths and heights of child forms
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag)))
-                        oPTform.Height = VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag)))
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag))), VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag))))
 
                     End If
                 Next
@@ -780,8 +787,7 @@ nextsave:
                 'restore widths and heights of child forms
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag)))
-                        oPTform.Height = VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag)))
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag))), VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag))))
 
                     End If
                 Next
@@ -790,8 +796,7 @@ nextsave:
                 'restore widths and heights of child forms
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag)))
-                        oPTform.Height = VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag)))
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(WidthArray(CInt(oPTform.Tag))), VB6.TwipsToPixelsY(HeightArray(CInt(oPTform.Tag))))
 
                     End If
                 Next
@@ -1226,8 +1231,7 @@ Cancelling:
             Case 1       'Hourly
                 For Each oPTform In colDocuments
                     If IsNumeric(oPTform.Tag) Then
-                        oPTform.Width = VB6.TwipsToPixelsX(PTw)
-                        oPTform.Height = VB6.TwipsToPixelsY(PTh)
+                        oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         oPTform.Top = VB6.TwipsToPixelsY(PTt)
                         oPTform.Left = VB6.TwipsToPixelsX(PTL)
                         SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1239,8 +1243,7 @@ Cancelling:
             Case 2       'Overnight
                 For Each oPTANNUALForm In colDocuments
                     If IsNumeric(oPTANNUALForm.Tag) Then
-                        oPTANNUALForm.Width = VB6.TwipsToPixelsX(PTw)
-                        oPTANNUALForm.Height = VB6.TwipsToPixelsY(PTh)
+                        oPTANNUALForm.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         oPTANNUALForm.Top = VB6.TwipsToPixelsY(PTt)
                         oPTANNUALForm.Left = VB6.TwipsToPixelsX(PTL)
                         SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1252,8 +1255,7 @@ Cancelling:
             Case 3 'Alternate Hourly form
                 For Each AHPT In colDocuments
                     If IsNumeric(AHPT.Tag) Then
-                        AHPT.Width = VB6.TwipsToPixelsX(PTw)
-                        AHPT.Height = VB6.TwipsToPixelsY(PTh)
+                        AHPT.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         AHPT.Top = VB6.TwipsToPixelsY(PTt)
                         AHPT.Left = VB6.TwipsToPixelsX(PTL)
                         SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1287,8 +1289,7 @@ Cancelling:
                 For Each oPTform In colDocuments
                     If oPTform.WindowState <> FormWindowState.Maximized Then
                         If IsNumeric(oPTform.Tag) Then
-                            oPTform.Width = VB6.TwipsToPixelsX(PTw)
-                            oPTform.Height = VB6.TwipsToPixelsY(PTh)
+                            oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
                             SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1303,8 +1304,7 @@ Cancelling:
                 For Each oPTform In colDocuments
                     If oPTform.WindowState <> FormWindowState.Maximized Then
                         If IsNumeric(oPTform.Tag) Then
-                            oPTform.Width = VB6.TwipsToPixelsX(PTw)
-                            oPTform.Height = VB6.TwipsToPixelsY(PTh)
+                            oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
                             SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1319,8 +1319,7 @@ Cancelling:
                 For Each oPTform In colDocuments
                     If oPTform.WindowState <> FormWindowState.Maximized Then
                         If IsNumeric(oPTform.Tag) Then
-                            oPTform.Width = VB6.TwipsToPixelsX(PTw)
-                            oPTform.Height = VB6.TwipsToPixelsY(PTh)
+                            oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
                             SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
@@ -1525,6 +1524,7 @@ CancelAddChild:
             Case 6
                 gbChild6Exist = True
         End Select
+        Call setAHStatusBarPercent() ' the family's average, the new child counted
         Call SetPDFEnabled()
         Dim HAF As frmHrlyAnnual
         For Each HAF In MdiChildren

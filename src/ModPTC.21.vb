@@ -44,8 +44,8 @@ ErrDetermineRegistrationStatus:
     ''' <summary>
     ''' Checks the installation record of the install type DetermineRegistrationStatus found.
     ''' No setting passes it alone: a trial needs the licence component's hidden install date, a
-    ''' time-based install its CheckTValid, a licensed install an order the licence database knows
-    ''' and that has not expired. d gets the install date (trial, time-based) or the expiry date.
+    ''' time-based install its CheckTValid, a licensed install an order the licence database
+    ''' matched (gsMasterOrderNumber set) and that has not expired. d gets the install date (trial, time-based) or the expiry date.
     ''' certStat: -1 no installation record (or an unknown install type); 7 the record is there but
     ''' the licence component, the licence database or the thin-client file did not confirm it.
     ''' On True: 1 EVALUATION, 2 TIMEBASED, 3 STANDALONE, 4 NETWORK, 5 THINCLIENT, 6 CASEBASED.
@@ -100,8 +100,10 @@ ErrDetermineRegistrationStatus:
                 sKeyCode = EVTADOREgSettings.GetBSSetting(sVersion, "Preferences", "KEYCODE", "NADAS")
                 sOrderNumber = EVTADOREgSettings.GetBSSetting(sVersion, "Preferences", "ORDERNUMBER", "NADAS")
                 If sKeyCode = "NADAS" Or sOrderNumber = "NADAS" Or InStr(sCertificate, sVersion) = 0 Then Exit Function
-                ' CheckExpiration is True for an expired, unknown or unconfirmed order.
-                If Not CheckExpiration(sVersion, sOrderNumber, d) Then
+                ' CheckExpiration is True for an expired, unknown or unconfirmed order; only a matched
+                ' order sets gsMasterOrderNumber, so an unreachable database passes no clock.
+                gsMasterOrderNumber = ""
+                If Not CheckExpiration(sVersion, sOrderNumber, d) And gsMasterOrderNumber <> "" Then
                     Select Case gsInstallType
                         Case cSTANDALONEINSTALL
                             certStat = 3

@@ -47,6 +47,11 @@ Partial Module ModPTC
         Next
 
         bCreateFlag = False
+        ' Imported children are 2-week children: the labels and names File > New gives that kind.
+        gsDADLABEL.Value = "F"
+        gsMOMLABEL.Value = "M"
+        gsMOMNAME.Value = "Mother"
+        gsDADNAME.Value = "Father"
         Dim i As Short
         For i = 1 To 6
             ' All six child slots are read one by one. A slot creates a child only when it comes
@@ -71,6 +76,8 @@ Partial Module ModPTC
         Next
         If glNumChildren <> 0 Then
             gbDataChanged = True
+            ' A new family, as File > New makes one: the first Save asks for a file name.
+            SaveSetting(Get_sVersion(), "FILELIST", "Currentfile", "")
         Else
             MsgBox("The file " & fName & vbCrLf & "does not contain any children or the file is not a valid Chid Support file." & vbCrLf & "Import Failed", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, My.Application.Info.Title & " - Import ERROR")
             ' Stops the missing-file message below from showing as well.

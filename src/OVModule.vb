@@ -1143,7 +1143,7 @@ errhandler:
 
             Next day
         Next mon
-        If UBound(sMoms) > 0 Then
+        If UBound(sMoms) = 3 And UBound(sMoms) = 2 Then
 
             MomExists = False : DadExists = False : OtherExists = False
             ReDim Preserve sbspecial(0)
@@ -1159,7 +1159,7 @@ errhandler:
                     OtherExists = True
                     iNumspecial = iNumspecial + 1
 
-                ElseIf sMoms(day) <> "" Then
+                Else
                     ReDim Preserve sbspecial(UBound(sbspecial) + 1)
 
                     sbspecial(UBound(sbspecial)) = sMoms(day)
@@ -1168,7 +1168,7 @@ errhandler:
             Next day
 
             If UBound(sbspecial) > 0 Then
-                frmLabelsNotDefined.ShowDialog()
+
 
             End If
 

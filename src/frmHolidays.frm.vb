@@ -329,6 +329,7 @@ Error_Renamed:
 				' takes the custom-holiday path below, and any other type only closes the form.
 				If gbScheduleType = 2 Then
 					Call SetHolidaysOnAllChildForms(False)
+					setOVStatusBarPercent() ' the averages, in place of the holiday progress text
                 ElseIf gbScheduleType = 3 Then
 
                     ' One row per child from 0 to glNumChildren, with a single column.

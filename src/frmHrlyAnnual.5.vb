@@ -212,7 +212,7 @@ NextChild:          Next child
                         'Unload all forms
                         System.Windows.Forms.Application.DoEvents()
                         For Each child In MDIForm1.colDocuments
-                            Select Case Me.Tag
+                            Select Case child.Tag
 
                                 Case "1"
 
@@ -244,6 +244,7 @@ NextChild:          Next child
 
                             '   decrement the number of children for this family
                             ModPTC.glNumChildren = ModPTC.glNumChildren - 1
+                            If gbExiting = False Then child.Close() ' the whole family closes, as above
 
                             '    remove the document from the collection
                             MDIForm1.colDocuments.Remove(lDoc)

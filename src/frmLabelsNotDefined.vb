@@ -5,8 +5,4 @@ Option Explicit On
 ''' </summary>
 Friend Class frmLabelsNotDefined
     Inherits System.Windows.Forms.Form
-
-    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        Me.Close()
-    End Sub
 End Class

@@ -1131,7 +1131,7 @@ Mycontinue:
                 Application.DoEvents()
 
                 For Each i In MDIForm1.colDocuments
-                    Select Case Me.Tag
+                    Select Case i.Tag
                         Case CStr(1)
                             gbChild1Exist = False
                             ChildFormName = "child1form"
@@ -1155,6 +1155,7 @@ Mycontinue:
                     End Select
 
                     glNumChildren = glNumChildren - 1
+                    If Not gbEXITING Then i.Close() ' the whole family closes, as in the branch above
 
                     MDIForm1.colDocuments.Remove(ChildFormName)
 

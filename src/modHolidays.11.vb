@@ -29,7 +29,7 @@ Partial Module modHolidays
         ' Only row 1 of the holiday array is read, starting at index 1.
         For i = 1 To UBound(aUDAHChildHolidays, 2)
             For j = 0 To 25
-                If IsNumeric(tempform.F1Book1.TextRC(j * 46 + 5, 29)) = True Then
+                If IsDate(tempform.F1Book1.TextRC(j * 46 + 5, 29)) = True Then
                     HolidayDate = CDate(tempform.F1Book1.TextRC(j * 46 + 5, 29))
                     
                     If IsDate(aUDAHChildHolidays(1, i).HolidayDate) = True Then

@@ -39,6 +39,9 @@ Partial Module modHolidays
         TodateRow = 5
         itodate = 6
 
+        ' Selecting the INCLUDE names below moves the book to sheet 5: the caller's sheet is put
+        ' back at the end.
+        nSaveSheet = subcurform.F1Book1.Sheet
 
         If bUseDefaultFile Then
             ' If the file named by the registry setting is missing, default.bhf is copied to that
@@ -260,6 +263,7 @@ GetHols:
 NextInclude:
         Next i
 endit:
+        subcurform.F1Book1.Sheet = nSaveSheet
         Exit Sub
 NoRefField:
         Resume endit

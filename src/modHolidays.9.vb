@@ -274,9 +274,9 @@ proc_err:
         ConvertDateFromGregorianToHijri(strIslamicYear, strCurrdate)
         strIslamicYear = Right(strCurrdate, 4)
 
-        ' Unlike SetIslamicHolidays, this is not year-first; ar-SA parsing decides which field is
-        ' the day.
-        strCurrdate = ("12/11/" & CStr(strIslamicYear))
+        ' Unlike SetIslamicHolidays, this is not year-first: ar-SA parsing reads day/month/year,
+        ' so 11/12 is the 11th of month 12 and 1/10 the 1st of month 10, as SetIslamicHolidays gives.
+        strCurrdate = ("11/12/" & CStr(strIslamicYear))
         ConvertDateFromHijriToGregorian(strhijridate1, strCurrdate)
         tempform.F1Book1.Selection = ("I1" & xyear & "START")
         tempform.F1Book1.Entry = VB6.Format(strhijridate1, "MM/DD/YYYY")
@@ -286,7 +286,7 @@ proc_err:
         End If
 
 
-        strCurrdate = ("10/1/" & CStr(strIslamicYear))
+        strCurrdate = ("1/10/" & CStr(strIslamicYear))
         ConvertDateFromHijriToGregorian(strhijridate2, strCurrdate)
         tempform.F1Book1.Selection = ("I2" & xyear & "START")
         tempform.F1Book1.Entry = VB6.Format(strhijridate2, "MM/DD/YYYY")

@@ -877,8 +877,10 @@ Namespace AxVCF150
             Return New F1CellFormat
         End Function
 
+        ' The format read carries every property of the cell: SetCellFormat applies them all.
         Public Function GetCellFormat() As F1CellFormat
-            Return Book.ReadFormat(mSheet, mSel(0).R1, mSel(0).C1)
+            GetCellFormat = Book.ReadFormat(mSheet, mSel(0).R1, mSel(0).C1)
+            GetCellFormat.Changed.AddRange(GetCellFormat.V.Keys)
         End Function
 
         Public Sub SetCellFormat(ByVal pCellFormat As F1CellFormat)

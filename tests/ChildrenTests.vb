@@ -210,15 +210,14 @@ Public Class ChildrenTests
              End Sub)
     End Sub
 
-    <Theory>
-    <InlineData("", False)>
-    <InlineData("Dora", True)>
-    Public Sub EmptyOrCancelledChildNameIsRefused(ByVal sName As String, ByVal bCancel As Boolean)
+    ' Cancel in frmAddChild blanks the name: the empty-name path.
+    <Fact>
+    Public Sub CancelledChildNameIsRefused()
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
                      NewFamily(m, "Anna")
-                     Using a = Answers(New Queue(Of String)({sName}), cancelName:=bCancel)
+                     Using a = Answers(New Queue(Of String)({"Dora"}), cancelName:=True)
                          m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
                          Assert.Contains("frmAddChild", a.Seen)
                      End Using
@@ -227,6 +226,42 @@ Public Class ChildrenTests
                      Assert.Equal(1, m.MdiChildren.Length)
                      Assert.Equal(1S, ModPTC.glNumChildren)
                      Assert.False(ModPTC.gbChild2Exist)
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    ' Arrange > Cascade: four children, each placed down and right of the one before.
+    <Fact>
+    Public Sub CascadeStaggersTheChildren()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     NewFamily(m, "Anna", "Ben", "Cleo", "Dan")
+                     m.mnuCascade_Click(m.mnuCascade, EventArgs.Empty)
+                     Dim places = m.MdiChildren.Select(Function(c) c.Location).OrderBy(Function(p) p.X).ToList()
+                     For i As Integer = 1 To 3
+                         Assert.True(places(i).X > places(i - 1).X AndAlso places(i).Y > places(i - 1).Y, String.Join(" ", places))
+                     Next
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    ' F7 (Resize all same as active) from the maximised child the last Add leaves active: every
+    ' child gets its width and height.
+    <Fact>
+    Public Sub ResizeAllSameAsActiveCopiesWidthAndHeight()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Dim kids = NewFamily(m, "Anna", "Ben", "Cleo", "Dan")
+                     Assert.Equal(FormWindowState.Maximized, m.ActiveMdiChild.WindowState)
+                     Dim active As Drawing.Size = m.ActiveMdiChild.Size
+                     m.mnuResizeMatching_Click(m.mnuResizeMatching, EventArgs.Empty)
+                     Assert.All(kids, Sub(k) Assert.Equal(active, k.Size))
                  Finally
                      CloseAll()
                  End Try

@@ -395,29 +395,88 @@ Public Class FamilyFileTests
              End Sub)
     End Sub
 
+    ' A child-support file of two children, as the calculator writes it.
+    Private Shared Function TwoChildKS8(ByVal sDir As String) As String
+        Dim sFile As String = IO.Path.Combine(sDir, "family.KS8")
+        IO.File.WriteAllLines(sFile, {"""STATEDATE"",""KS09052012""", """STATEDATE"",""KS09052012""",
+                                      """CHILD1NAME"",""Alex""", """CHILD1BIRTHDATE"",""" & BornYearsAgo(10) & """",
+                                      """CHILD2BIRTHDATE"",""" & BornYearsAgo(14) & """", """CHILD2NAME"",""Bea"""})
+        Return sFile
+    End Function
+
     <Fact>
     Public Sub ImportOfTwoChildFileMakesHourlyChildren()
         OnUi(Sub()
                  Dim sDir As String = NewFolder()
-                 Dim sFile As String = IO.Path.Combine(sDir, "family.KS8")
-                 IO.File.WriteAllLines(sFile, {"""STATEDATE"",""KS09052012""", """STATEDATE"",""KS09052012""",
-                                               """CHILD1NAME"",""Alex""", """CHILD1BIRTHDATE"",""" & BornYearsAgo(10) & """",
-                                               """CHILD2BIRTHDATE"",""" & BornYearsAgo(14) & """", """CHILD2NAME"",""Bea"""})
+                 Dim sFile As String = TwoChildKS8(sDir)
+                 Dim sSaved As String = IO.Path.Combine(sDir, "imported.PT8")
+                 Dim sLast As String = IO.Path.Combine(sDir, "last.PT8")
                  Dim m As MDIForm1 = OpenMain()
+                 ' The labels and names as the program starts, before any family: blank; the last
+                 ' session's family file still recorded.
+                 ModPTC.gsMOMLABEL.Value = "" : ModPTC.gsDADLABEL.Value = "" : ModPTC.gsMOMNAME.Value = "" : ModPTC.gsDADNAME.Value = ""
+                 IO.File.WriteAllText(sLast, "last")
+                 SaveSetting(ModPTC.Get_sVersion(), "FILELIST", "Currentfile", sLast)
                  Try
-                     Using a = Answers(m, 0, New Queue(Of String()), New Queue(Of String)({sFile}))
+                     Using a = Answers(m, 0, New Queue(Of String()), New Queue(Of String)({sFile, sSaved}))
                          m.mnuImport_Click(m.mnuImport, EventArgs.Empty)
                          Assert.DoesNotContain(a.Seen, Function(s) s.Contains("Import Failed"))
+                         Dim kids = m.MdiChildren.Cast(Of frmPTMainForm)().OrderBy(Function(k) CInt(k.Tag)).ToArray()
+                         Assert.Equal({"Alex", "Bea"}, kids.Select(Function(k) k.Text).ToArray())
+                         ' 10 years: 7-12; 14 years: 13-15.
+                         Assert.Equal({"7-12", "13-15"}, kids.Select(Function(k) k.Combo1.Text).ToArray())
+                         Assert.Equal(2S, ModPTC.glNumChildren)
+                         Assert.Equal(1S, ModPTC.gbScheduleType)
+                         Assert.True(ModPTC.gbDataChanged)
+                         ' Alex's first 8 hours of the 14 days to Father.
+                         For r As Integer = 7 To 14
+                             For c As Integer = 3 To 16
+                                 kids(0).DisplayF1Book.TextRC(r, c) = "F"
+                             Next
+                         Next
+                         ' A new family: Save asks for a name.
+                         m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
                      End Using
-                     Dim kids = m.MdiChildren.Cast(Of frmPTMainForm)().OrderBy(Function(k) CInt(k.Tag)).ToArray()
-                     Assert.Equal({"Alex", "Bea"}, kids.Select(Function(k) k.Text).ToArray())
-                     ' 10 years: 7-12; 14 years: 13-15.
-                     Assert.Equal({"7-12", "13-15"}, kids.Select(Function(k) k.Combo1.Text).ToArray())
-                     Assert.Equal(2S, ModPTC.glNumChildren)
-                     Assert.Equal(1S, ModPTC.gbScheduleType)
-                     Assert.True(ModPTC.gbDataChanged)
+                     Assert.Equal("last", IO.File.ReadAllText(sLast))
+                     ' Saved with the 2-week labels and the father's share the status bar shows.
+                     Dim lines = IO.File.ReadAllLines(sSaved)
+                     Assert.Contains("""MOTHERLABEL"",""M""", lines)
+                     Assert.Contains("""FATHERLABEL"",""F""", lines)
+                     Dim sDad As String = lines.Single(Function(l) l.StartsWith("""AVGPERCENTDAD""")).Split(""""c)(3).Trim()
+                     Assert.EndsWith("Father Avg ParentingTime = " & sDad & "%", m.StatusBar1.Text)
                  Finally
                      CloseAll()
+                     ForgetSettings()
+                     IO.Directory.Delete(sDir, True)
+                 End Try
+             End Sub)
+    End Sub
+
+    ' File > Import with a saved, unchanged family open: the family closes and the import is a new
+    ' family, whose Save asks for a file name and leaves the earlier file as it was.
+    <Fact>
+    Public Sub ImportAfterASaveIsANewFamily()
+        OnUi(Sub()
+                 Dim sDir As String = NewFolder()
+                 Dim sFile As String = TwoChildKS8(sDir)
+                 Dim sOld As String = IO.Path.Combine(sDir, "saved.PT8")
+                 Dim sNew As String = IO.Path.Combine(sDir, "imported.PT8")
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Using a = Answers(m, 0, New Queue(Of String())({New String() {"Anna", BornYearsAgo(10)}, New String() {"Ben", BornYearsAgo(2)}}), New Queue(Of String)({sOld, sFile, sNew}))
+                         m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
+                         m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
+                         m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
+                         Dim saved As Byte() = IO.File.ReadAllBytes(sOld)
+                         m.mnuImport_Click(m.mnuImport, EventArgs.Empty)
+                         Assert.Equal({"Alex", "Bea"}, m.MdiChildren.Select(Function(k) k.Text).OrderBy(Function(t) t).ToArray())
+                         m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
+                         Assert.True(IO.File.Exists(sNew))
+                         Assert.Equal(saved, IO.File.ReadAllBytes(sOld))
+                     End Using
+                 Finally
+                     CloseAll()
+                     ForgetSettings()
                      IO.Directory.Delete(sDir, True)
                  End Try
              End Sub)

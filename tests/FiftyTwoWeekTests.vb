@@ -174,6 +174,11 @@ Public Class FiftyTwoWeekTests
                      Assert.Equal("98%", anna.Label10.Text)
                      Assert.Equal("2%", anna.Label9.Text)
                      Assert.Equal("Mother Avg ParentingTime = 98%   -   Father Avg ParentingTime = 2%", m.StatusBar1.Text)
+                     ' A second child, all mother's: the family's average of the two.
+                     Using a = Answers(New Queue(Of String)({"Ben"}))
+                         m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
+                     End Using
+                     Assert.Equal("Mother Avg ParentingTime = 99%   -   Father Avg ParentingTime = 1%", m.StatusBar1.Text)
                  Finally
                      CloseAll()
                  End Try

@@ -18,15 +18,22 @@ Public Class HolidayTests
 
     ' File > New, Overnights, with the first child; then Children > Add a Child for each further name.
     Private Shared Sub NewOvernightFamily(ByVal m As MDIForm1, ByVal ParamArray names() As String)
+        NewFamily(m, 1, names)
+    End Sub
+
+    ' File > New of the kind (Option2 index: 1 overnight, 2 52-week hourly) with the first child;
+    ' then Children > Add a Child for each further name.
+    Private Shared Sub NewFamily(ByVal m As MDIForm1, ByVal iKind As Integer, ByVal ParamArray names() As String)
         Dim q As New Queue(Of String)(names)
         Using a As New DialogAnswerer(Function(f, s)
                                           If TypeOf f Is frmScheduleType Then
                                               Dim st As frmScheduleType = f
-                                              st.Option2(1).Checked = True
+                                              st.Option2(iKind).Checked = True
                                               st.Command1(0).PerformClick()
                                           ElseIf TypeOf f Is frmAddChild Then
                                               Dim ac As frmAddChild = f
                                               ac.txtChildName.Text = q.Dequeue()
+                                              ac.dtChildAge.Text = "1/1/2015"
                                               ac.cmdOK.PerformClick()
                                           Else
                                               Return DialogResult.OK
@@ -209,6 +216,7 @@ Public Class HolidayTests
                          Assert.Equal("Camp week", child.F1Book1.TextSRC(5, 37, 3))
                          Assert.Equal("1", child.F1Book1.TextSRC(5, 37, 6))
                      Next
+                     Assert.StartsWith("Mother Avg ParentingTime = ", m.StatusBar1.Text)
                  Finally
                      CloseAll()
                  End Try
@@ -258,6 +266,34 @@ Public Class HolidayTests
                      OpenHolidays(m, Sub(h) sShown = String.Join(";", h.txtUDHolName(0).Text, h.gtUDStartDate(0).Text, h.gtUDEndDate(0).Text, h.chkUDInclude(0).CheckState,
                                                                  h.txtUDHolName(11).Text, h.gtUDStartDate(11).Text, h.gtUDEndDate(11).Text, h.chkUDInclude(11).CheckState))
                      Assert.Equal(";;;Unchecked;Camp week;" & CStr(DateSerial(iYear, 7, 14)) & ";" & CStr(DateSerial(iYear, 7, 16)) & ";Checked", sShown)
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
+    ' 52-week family: a user-defined holiday in the first fortnight is coloured on that fortnight's
+    ' grid, on the days it covers.
+    <Fact>
+    Public Sub FiftyTwoWeekUserHolidayIsColouredOnItsFortnight()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     NewFamily(m, 2, "Anna")
+                     Dim anna As frmHrlyAnnual = m.colDocuments("child1form")
+                     Dim dStart As Date = anna.sftmStDate.Contents.DateTime
+                     OpenHolidays(m, Sub(h)
+                                         EnterUserHoliday(h, CStr(dStart.AddDays(2)), CStr(dStart.AddDays(3)))
+                                         h.Command1(1).PerformClick()    ' Apply
+                                     End Sub)
+                     Dim sColours As String = ""
+                     For c As Integer = 3 To 8
+                         Dim iStyle As Short, fg, bg As UInteger
+                         anna.DisplayF1Book.SetSelection(3, c, 3, c)
+                         anna.DisplayF1Book.GetPattern(iStyle, fg, bg)
+                         sColours &= " " & Hex(fg)
+                     Next
+                     Assert.Equal(" FFFFFF FFFFFF D64EAD D64EAD FFFFFF FFFFFF", sColours)
                  Finally
                      CloseAll()
                  End Try

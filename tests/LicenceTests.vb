@@ -20,7 +20,8 @@ Public Class LicenceTests
                      Dim d As Date
                      ModPTC.DetermineRegistrationStatus()
                      Assert.Equal("STANDALONE", ModPTC.gsInstallType)
-                     ' The licence database can't confirm the order: refused, with the record found.
+                     ' The licence database can't be reached, so no order is matched: refused, with the
+                     ' record found, whatever CheckExpiration's fallback date answers for today.
                      Assert.False(ModPTC.chkInstallCert(certStat, d))
                      Assert.Equal(7, certStat)
                  Finally

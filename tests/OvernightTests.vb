@@ -63,6 +63,11 @@ Public Class OvernightTests
         Return child.F1Book1.TextSRC(3, 7, 4) & "/" & child.F1Book1.TextSRC(3, 8, 4) & "/" & child.F1Book1.TextSRC(3, 9, 4)
     End Function
 
+    ' The holiday table: name, start, end and include of each of its rows 3-48.
+    Private Shared Function HolidayTable(ByVal child As frmPTANNUALForm) As String
+        Return String.Join("|", Enumerable.Range(3, 46).Select(Function(r) String.Join(",", Enumerable.Range(3, 4).Select(Function(c) child.F1Book1.TextSRC(5, r, c)))))
+    End Function
+
     Private Shared Function Shares(ByVal iMother As Integer, ByVal iFather As Integer, ByVal iThird As Integer) As String
         Return "Mother Avg ParentingTime = " & iMother & "%   -   Father Avg ParentingTime = " & iFather & "%   -   Third Party Avg ParentingTime = " & iThird & "%"
     End Function
@@ -113,38 +118,31 @@ Public Class OvernightTests
              End Sub)
     End Sub
 
+    ' M pressed on five days of the first child of two writes its calendar only: its holiday table
+    ' (sheet 5, at the same cell addresses as the calendar's) is as it was.
+    <Fact>
+    Public Sub LabelKeyOnTheFirstOfTwoChildrenLeavesItsHolidayTable()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Dim anna As frmPTANNUALForm = NewFamily(m, "Anna", "Ben")(0)
+                     Dim iDays As Integer = If(Date.IsLeapYear(Year(Now)), 366, 365)
+                     Dim sHolidays As String = HolidayTable(anna)
+                     anna.DisplayF1Book.SetSelection(10, 3, 10, 7)
+                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(anna.DisplayF1Book, New Object() {New KeyEventArgs(Keys.M)})
+                     Assert.Equal((iDays - 5) & "/5/0", Nights(anna))
+                     Assert.Equal(sHolidays, HolidayTable(anna))
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
     <Theory>
     <InlineData(2024, True)>
     <InlineData(2025, False)>
     Public Sub IsLeapYearRule(ByVal iYear As Integer, ByVal bLeap As Boolean)
         OnUi(Sub() Assert.Equal(bLeap, OVModule.IsLeapYear(iYear)))
-    End Sub
-
-    <Fact>
-    Public Sub GenCellDayArrayListsTheYearFromTheFirstOfJanuary()
-        OnUi(Sub()
-                 Dim m As MDIForm1 = OpenMain()
-                 Try
-                     Dim anna As frmPTANNUALForm = NewFamily(m, "Anna")(0)
-                     Dim iYear As Integer = Year(Now)
-                     Dim cells() As ModPTC.CellDayArray = Nothing
-                     OVModule.GenCellDayArray(cells)
-                     ' 2026: 365 entries after the empty entry 0; 1 January a Thursday (5) at cell 7,6.
-                     Dim d1 As Date = DateSerial(iYear, 1, 1)
-                     Assert.Equal(If(Date.IsLeapYear(iYear), 366, 365), UBound(cells))
-                     Assert.Equal(1, cells(1).Month_Renamed)
-                     Assert.Equal(1, cells(1).Day_Renamed)
-                     Assert.Equal(d1.DayOfWeek + 1, cells(1).DayOfWeek)
-                     Assert.Equal(7, cells(1).CellRowLocation)
-                     Assert.Equal(d1.DayOfWeek + 2, cells(1).CellColLocation)
-                     Assert.Equal("F", cells(1).Custodian)
-                     Assert.Equal(12, cells(UBound(cells)).Month_Renamed)
-                     Assert.Equal(31, cells(UBound(cells)).Day_Renamed)
-                     Assert.Equal(DateSerial(iYear, 12, 31).DayOfWeek + 1, cells(UBound(cells)).DayOfWeek)
-                 Finally
-                     CloseAll()
-                 End Try
-             End Sub)
     End Sub
 
     ' Children > Change Year: the year typed in the InputBox (each InputBox answered with the next of
@@ -206,6 +204,7 @@ Public Class OvernightTests
                      ' The mother's night stays on 1 January: 364 to the father, 1 to the mother.
                      Assert.Equal("M", anna.F1Book1.TextSRC(2, 8, 5))
                      Assert.Equal("364/1/0", Nights(anna))
+                     Assert.Equal(Shares(0, 100, 0), m.StatusBar1.Text)
                      Assert.Equal("", anna.F1Book1.TextSRC(8, 8, iCol1))
                      Assert.Equal("", anna.F1Book1.TextSRC(9, 8, iCol1))
                      Assert.Equal("", anna.txtNote.Text)

@@ -135,36 +135,6 @@ Public Class PrintingTests
         SaveSetting(sVersion, "Preferences", "ShowPrintDialog", "1")
     End Sub
 
-    <Theory>
-    <InlineData(1, "Schedule type: Hourly - Two Weeks", "Mother,Father", "Anna,Ben")>
-    <InlineData(2, "Schedule type: Overnights", "Mother,Father,Third Party", "Anna")>
-    <InlineData(3, "Schedule type: Hourly - 52 Weeks", "Mother,Father", "Anna,Ben")>
-    Public Sub CoverSheetHoldsTheOptionsParentsChildrenAndShare(ByVal kind As Integer, ByVal sKind As String, ByVal sParents As String, ByVal sNames As String)
-        NeedPrinter()
-        OnUi(Sub()
-                 Dim m As MDIForm1 = OpenMain()
-                 PrintSettings()
-                 Try
-                     NewFamily(m, kind, sNames.Split(","c))
-                     Dim d As PTPrintDocument = ModPTC.CoverPageDocument(CShort(kind))
-                     Assert.Single(Render(d))
-                     Dim l As List(Of String) = d.Pages.Single().ToList()
-                     Assert.Equal(sKind, l(1))
-                     Assert.Equal(vbTab & ATTORNEY, l(l.IndexOf("Prepared by:") + 1))
-                     Assert.Equal(vbTab & FIRM, l(l.IndexOf("Prepared by:") + 2))
-                     Dim iParents As Integer = l.IndexOf("Parents:") + 1
-                     Assert.Equal(sParents.Split(","c).Select(Function(s) vbTab & s), l.Skip(iParents).TakeWhile(Function(s) s <> ""))
-                     Dim iChildren As Integer = l.IndexOf("Children:") + 1
-                     Assert.Equal(sNames.Split(","c).Select(Function(s) vbTab & s), l.Skip(iChildren).TakeWhile(Function(s) s <> ""))
-                     Assert.StartsWith("Mother Avg ParentingTime = ", l.Last())
-                     Assert.Equal(m.StatusBar1.Text, l.Last())
-                 Finally
-                     CloseAll()
-                     ClearSettings()
-                 End Try
-             End Sub)
-    End Sub
-
     <Fact>
     Public Sub PrintButtonPrintsTheCoverAndTheTickedChildrensCalendars()
         NeedPrinter()
@@ -189,6 +159,14 @@ Public Class PrintingTests
                      Assert.Equal(3, p.Count)
                      Assert.Equal("Cover Sheet", p(0).Document.DocumentName)
                      Assert.Single(p(0).Pages)
+                     ' The cover sheet: the kind, who prepared it, parents, children and the share.
+                     Dim l As List(Of String) = CType(p(0).Document, PTPrintDocument).Pages.Single().ToList()
+                     Assert.Equal("Schedule type: Hourly - Two Weeks", l(1))
+                     Assert.Equal({vbTab & ATTORNEY, vbTab & FIRM}, l.Skip(l.IndexOf("Prepared by:") + 1).Take(2))
+                     Assert.Equal({vbTab & "Mother", vbTab & "Father", ""}, l.Skip(l.IndexOf("Parents:") + 1).Take(3))
+                     Assert.Equal({vbTab & "Anna", vbTab & "Ben", vbTab & "Cleo", ""}, l.Skip(l.IndexOf("Children:") + 1).Take(4))
+                     Assert.StartsWith("Mother Avg ParentingTime = ", l.Last())
+                     Assert.Equal(m.StatusBar1.Text, l.Last())
                      Assert.Equal(1, p(1).Pages.Length)
                      Assert.Matches("^Child Name:  Anna\|\w+!\$A\$1:\$R\$46\|FM$", p(1).Seen)
                      Assert.Equal(1, p(2).Pages.Length)

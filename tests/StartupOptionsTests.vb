@@ -323,11 +323,10 @@ Public Class StartupOptionsTests
                  ModPTC.gsVersion = ModPTC.gcPARENTINGTIME
                  Try
                      MyProject.Forms.frmSplash.Show()
-                     Dim sw As Stopwatch = Stopwatch.StartNew()
+                     Dim shown As New List(Of String)
+                     AddHandler MyProject.Forms.frmSplash.Label1.TextChanged, Sub(o, e) shown.Add(MyProject.Forms.frmSplash.Label1.Text)
                      ModPTC.TimeCountDown(1)
-                     sw.Stop()
-                     Assert.Equal("0", MyProject.Forms.frmSplash.Label1.Text)
-                     Assert.InRange(sw.ElapsedMilliseconds, 950, 2500)
+                     Assert.Equal({"1", "0"}, shown.Distinct())
                      Assert.Equal(ModPTC.Get_sFullVersionName(), MyProject.Forms.frmSplash.Label2.Text)
                      MyProject.Forms.frmSplash.Close()
                  Finally
