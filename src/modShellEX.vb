@@ -31,8 +31,9 @@ Module modShellEX
             Case EShellShowConstants.essSW_SHOWMAXIMIZED
                 psi.WindowStyle = ProcessWindowStyle.Maximized
         End Select
-        ' Mono runs an existing file only when it is executable: there a document goes to xdg-open.
-        If Environment.OSVersion.Platform = PlatformID.Unix AndAlso IO.File.Exists(sFile.Replace("\", "/")) AndAlso Not sFile.ToLower().EndsWith(".exe") Then psi.FileName = "xdg-open" : psi.Arguments = """" & sFile.Replace("\", "/") & """"
+        ' Mono runs an existing file only when it is executable and opens no web address: there a
+        ' document or an address goes to xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix AndAlso (IO.File.Exists(sFile.Replace("\", "/")) OrElse sFile Like "http*://*") AndAlso Not sFile.ToLower().EndsWith(".exe") Then psi.FileName = "xdg-open" : psi.Arguments = """" & sFile.Replace("\", "/") & """"
         Process.Start(psi)
         ShellEx = True
         Exit Function

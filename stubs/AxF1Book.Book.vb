@@ -67,7 +67,8 @@ Namespace AxVCF150
         Private Styles As New Dictionary(Of String, ICellStyle)
         Private Fonts As New Dictionary(Of String, IFont)
         Private Reads As New Dictionary(Of Short, F1CellFormat)
-        Private InRecalc, Pending As Boolean
+        Public InRecalc As Boolean
+        Private Pending As Boolean
 
         ' sPath "" gives an empty book of one sheet.
         Public Sub New(ByVal sPath As String)
@@ -314,16 +315,18 @@ Namespace AxVCF150
             Return c
         End Function
 
-        ' The cell ready for a new value: a formula is dropped (the style stays).
+        ' The cell ready for a new value: a formula is dropped (the style stays). The cell stays the
+        ' same object, as the evaluator knows it by that.
         Private Function CellForValue(ByVal nSheet As Integer, ByVal nRow As Integer, ByVal nCol As Integer) As ICell
             Dim c As ICell = GetCell(nSheet, nRow, nCol, True)
-            If c.CellType = CellType.Formula Then
-                Dim st As ICellStyle = c.CellStyle
-                c = c.Row.CreateCell(nCol - 1)  ' replaces the old cell
-                c.CellStyle = st
-            End If
+            If c.CellType = CellType.Formula Then c.SetCellType(CellType.Blank)
             Return c
         End Function
+
+        ' Tells the evaluator that a cell changed: only the results that depend on it are dropped.
+        Private Sub Touch(ByVal nSheet As Integer, ByVal nRow As Integer, ByVal nCol As Integer)
+            Ev.NotifyUpdateCell(GetCell(nSheet, nRow, nCol, True))
+        End Sub
 
         ' Typed input (bEntry) or text: "" blank, =formula and 'text and m/d/yyyy dates only as typed
         ' input, a number when the text reads as one, else text.
@@ -346,6 +349,7 @@ Namespace AxVCF150
             Else
                 CellForValue(nSheet, nRow, nCol).SetCellValue(sText)
             End If
+            Touch(nSheet, nRow, nCol)
         End Sub
 
         Private Shared Function IsNum(ByVal s As String, ByRef d As Double) As Boolean
@@ -354,6 +358,7 @@ Namespace AxVCF150
 
         Public Sub PutNumber(ByVal nSheet As Integer, ByVal nRow As Integer, ByVal nCol As Integer, ByVal d As Double)
             CellForValue(nSheet, nRow, nCol).SetCellValue(d)
+            Touch(nSheet, nRow, nCol)
         End Sub
 
         ' The formatted text of a cell (formula results evaluated), as the grid shows it.
@@ -425,6 +430,7 @@ Namespace AxVCF150
                 CellForValue(nSheet, nRow, nCol).SetCellValue(CStr(t))
             End If
             GetCell(nSheet, nRow, nCol, True).CellStyle = o(1)
+            Touch(nSheet, nRow, nCol)
         End Sub
 
         ' Values only (bAll False) or whole cells.
@@ -438,10 +444,13 @@ Namespace AxVCF150
                             r.RemoveCell(c)
                         Else
                             CellForValue(rg.S, i, c.ColumnIndex + 1).SetCellType(CellType.Blank)
+                            Touch(rg.S, i, c.ColumnIndex + 1)
                         End If
                     End If
                 Next
             Next
+            ' Removed cells: the evaluator forgets everything.
+            If bAll Then Ev.ClearAllCachedResultValues()
         End Sub
 
         '------------------------------------------------------------- geometry

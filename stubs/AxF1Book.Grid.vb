@@ -20,6 +20,7 @@ Namespace AxVCF150
         Private mEdit As TextBox
         Private mDown As Boolean
         Private mAnchorRow, mAnchorCol As Integer
+        Private mHeldKeys As New List(Of Message)
 
         ' Repaint = False holds back redrawing until it is True again.
         Public Property Repaint As Boolean
@@ -303,6 +304,27 @@ Namespace AxVCF150
             MyBase.OnMouseDoubleClick(e)
             Dim r, c As Integer
             If HitTest(e.X, e.Y, r, c) Then RaiseEvent DblClick(Me, New DF1Events_DblClickEvent(r, c))
+        End Sub
+
+        ' A key that comes while the workbook raises EndRecalc (a handler's DoEvents in the middle
+        ' of the program's writes) waits until the program is idle, as the real control's quick
+        ' recalculation left no time for one to come in between.
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg >= &H100 AndAlso m.Msg <= &H109 AndAlso mBook IsNot Nothing AndAlso (mBook.InRecalc OrElse mHeldKeys.Count > 0) Then
+                If mHeldKeys.Count = 0 Then AddHandler Application.Idle, AddressOf ReleaseKeys
+                mHeldKeys.Add(m)
+                Exit Sub
+            End If
+            MyBase.WndProc(m)
+        End Sub
+
+        Private Sub ReleaseKeys(ByVal sender As Object, ByVal e As EventArgs)
+            RemoveHandler Application.Idle, AddressOf ReleaseKeys
+            Dim held As Message() = mHeldKeys.ToArray()
+            mHeldKeys.Clear()
+            For Each m As Message In held
+                If Not IsDisposed Then MyBase.WndProc(m)
+            Next
         End Sub
 
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean

@@ -347,6 +347,7 @@ Namespace AxVCF150
         Private mMaxRow As Integer = 1
         Private mMaxCol As Integer = 1
         Private mRepaint As Boolean = True
+        Private mPaintPending As Boolean
         Private mColW As New Dictionary(Of Long, Integer)
         Private mRowH As New Dictionary(Of Long, Integer)
         Private mPrintArea As String = ""
@@ -409,6 +410,8 @@ Namespace AxVCF150
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If mBook IsNot Nothing Then mBook.Members.Remove(Me)
+            If mPaintPending Then RemoveHandler Application.Idle, AddressOf PaintWhenIdle
+            If mHeldKeys.Count > 0 Then RemoveHandler Application.Idle, AddressOf ReleaseKeys
             If disposing Then
                 For Each fn As Font In mFonts.Values
                     fn.Dispose()
@@ -475,15 +478,25 @@ Namespace AxVCF150
             Redraw()
         End Sub
 
+        ' The grid is painted once the program's message loop is idle, not after every change
+        ' (DoEvents in a handler does not raise Idle).
         Friend Sub Redraw()
+            If mRepaint AndAlso Not mPaintPending Then
+                mPaintPending = True
+                AddHandler Application.Idle, AddressOf PaintWhenIdle
+            End If
+        End Sub
+
+        Private Sub PaintWhenIdle(ByVal sender As Object, ByVal e As EventArgs)
+            RemoveHandler Application.Idle, AddressOf PaintWhenIdle
+            mPaintPending = False
             If mRepaint Then Invalidate()
         End Sub
 
-        ' After any change to the values: cached results are dropped and, with AutoRecalc, every
-        ' book sharing the workbook raises EndRecalc.
+        ' After any change to the values (the workbook has dropped the results that depend on the
+        ' changed cells): with AutoRecalc, every book sharing the workbook raises EndRecalc.
         Private Sub Changed()
             Modified = True
-            Book.Ev.ClearAllCachedResultValues()
             If AutoRecalc Then Book.RaiseRecalc() Else Book.RedrawAll()
         End Sub
 

@@ -5,8 +5,7 @@ Imports PT.My
 ''' <summary>
 ''' Issue 6: the 52-week hourly kind (frmHrlyAnnual): a new family and its children's start dates,
 ''' the grid's clicks and keys with the hour and share labels, the fortnight buttons, "Copy to / from"
-''' and the holiday names of row 3. Every fortnight load takes ~20 s here and a copy ~50 s, so only
-''' the copy test loads fortnights.
+''' and the holiday names of row 3.
 ''' </summary>
 Public Class FiftyTwoWeekTests
 
@@ -185,7 +184,7 @@ Public Class FiftyTwoWeekTests
              End Sub)
     End Sub
 
-    ' The copy, then the fortnight buttons on the copies (one copy and one load: both are slow).
+    ' The copy, then the fortnight buttons on the copies.
     <Fact>
     Public Sub CopiedFortnightsCountInTheShareAndTheirButtonShowsThem()
         OnUi(Sub()
@@ -227,8 +226,18 @@ Public Class FiftyTwoWeekTests
                      Assert.Equal("Mother Avg ParentingTime = 94%   -   Father Avg ParentingTime = 6%", m.StatusBar1.Text)
                      Assert.Equal("1", anna.Text1.Text)
                      ' An hour changed in the shown grid only (not yet in the array): the button saves it into
-                     ' fortnight 1, then shows fortnight 3 (array from row 89) with its copied hours.
+                     ' fortnight 1, then shows fortnight 3 (array from row 89) with its copied hours. F pressed
+                     ' on E7:G7 while the button writes on the Summary sheet waits: fortnight 4's totals there
+                     ' (E7:G7) stay.
                      anna.F1Book1.TextRC(7, 3) = "F"
+                     anna.DisplayF1Book.SetSelection(7, 5, 7, 7)
+                     Dim bPressed As Boolean = False
+                     AddHandler anna.DisplayF1Book.EndRecalc, Sub()
+                                                                   If bPressed Then Exit Sub
+                                                                   bPressed = True
+                                                                   Dim key As Message = Message.Create(anna.DisplayF1Book.Handle, &H100, New IntPtr(Keys.F), IntPtr.Zero)
+                                                                   GetType(Control).GetMethod("WndProc", NONPUBLIC).Invoke(anna.DisplayF1Book, New Object() {key})
+                                                               End Sub
                      anna._Command2_3.PerformClick()
                      Assert.Equal("3", anna.Text1.Text)
                      Assert.Equal("Week 5", anna.F1Book1.TextRC(4, 3))
@@ -243,6 +252,8 @@ Public Class FiftyTwoWeekTests
                      Assert.Equal("M", anna.F1Book1.TextSRC(1, 89, 2))
                      Assert.Equal("162", anna.lblFhrs(1).Text)
                      Assert.Equal("161", anna.lblFhrs(3).Text)
+                     Assert.Equal("336", anna.lblMhrs(4).Text)
+                     Assert.Equal("94%", anna.Label10.Text)
                  Finally
                      MyProject.Forms.frmAnHourlyCopy = Nothing
                      CloseAll()
