@@ -361,6 +361,7 @@ Friend Class PTPrintDocument
         If Not PrintController.IsPreview Then
             g.PageUnit = GraphicsUnit.Point
             K = 0.72
+            If iPage = 0 Then AxVCF150.AxF1BookBase.JobTitle(Me) ' the job carries the document's name
         End If
         r = New RectangleF(e.MarginBounds.Left * K, e.MarginBounds.Top * K, e.MarginBounds.Width * K, e.MarginBounds.Height * K)
         sfCentre.Alignment = StringAlignment.Center

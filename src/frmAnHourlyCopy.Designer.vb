@@ -148,7 +148,6 @@ Partial Class frmAnHourlyCopy
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(336, 469)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmbCopyFrom)
         Me.Controls.Add(Me.lstCopyTo)
@@ -168,6 +167,7 @@ Partial Class frmAnHourlyCopy
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Copy a 2-Week Schedule"
+        Me.ClientSize = New System.Drawing.Size(336, 469)
         CType(Me.Command1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

@@ -502,7 +502,7 @@ Partial Class frmPrinting
         Me._Option1_0.Location = New System.Drawing.Point(16, 20)
         Me._Option1_0.Name = "_Option1_0"
         Me._Option1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._Option1_0.Size = New System.Drawing.Size(145, 17)
+        Me._Option1_0.Size = New System.Drawing.Size(152, 17)
         Me._Option1_0.TabIndex = 2
         Me._Option1_0.TabStop = True
         Me._Option1_0.Text = "Print one month per page"
@@ -518,7 +518,7 @@ Partial Class frmPrinting
         Me._Option1_1.Location = New System.Drawing.Point(16, 40)
         Me._Option1_1.Name = "_Option1_1"
         Me._Option1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._Option1_1.Size = New System.Drawing.Size(145, 17)
+        Me._Option1_1.Size = New System.Drawing.Size(152, 17)
         Me._Option1_1.TabIndex = 3
         Me._Option1_1.TabStop = True
         Me._Option1_1.Text = "Print one quarter per page"
@@ -535,7 +535,7 @@ Partial Class frmPrinting
         Me._Option1_2.Location = New System.Drawing.Point(16, 60)
         Me._Option1_2.Name = "_Option1_2"
         Me._Option1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me._Option1_2.Size = New System.Drawing.Size(145, 17)
+        Me._Option1_2.Size = New System.Drawing.Size(152, 17)
         Me._Option1_2.TabIndex = 4
         Me._Option1_2.TabStop = True
         Me._Option1_2.Text = "Print one year per page"
@@ -646,7 +646,6 @@ Partial Class frmPrinting
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(475, 440)
         Me.ControlBox = False
         Me.Controls.Add(Me.Frame2)
         Me.Controls.Add(Me.Frame1)
@@ -668,6 +667,7 @@ Partial Class frmPrinting
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Alvotra Parenting Time Calculator® - Printing"
+        Me.ClientSize = New System.Drawing.Size(475, 440)
         Me.Frame2.ResumeLayout(False)
         Me.Frame1.ResumeLayout(False)
         Me.framePageOptions.ResumeLayout(False)

@@ -231,7 +231,6 @@ Partial Class frmTransfer
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(441, 127)
         Me.ControlBox = False
         Me.Controls.Add(Me.Command3)
         Me.Controls.Add(Me.Command1)
@@ -254,6 +253,7 @@ Partial Class frmTransfer
         Me.ShowInTaskbar = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Transfer a License"
+        Me.ClientSize = New System.Drawing.Size(441, 127)
         Me.WindowState = System.Windows.Forms.FormWindowState.Normal
         Me.FrameRegCodeentry.ResumeLayout(False)
         Me.ResumeLayout(False)

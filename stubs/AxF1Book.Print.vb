@@ -58,6 +58,7 @@ Namespace AxVCF150
                                               e.Graphics.PageUnit = GraphicsUnit.Point
                                               e.Graphics.ScaleTransform(0.72F, 0.72F)
                                               fk = 1 / 0.72F
+                                              If idx = 0 Then JobTitle(doc)
                                           End If
                                           Dim sf As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
                                           Dim hf As New Font("Arial", 10 * fk)
@@ -70,6 +71,20 @@ Namespace AxVCF150
                                       End Sub
             Return doc
         End Function
+
+        ' Mono's printing to CUPS drops the document name (its StartDoc sets the title on a copy of
+        ' the job's record), so every job, and the PDF printer's file and title, is "Untitled": the
+        ' name is set on the record of the job being printed. The program's own reports call it too.
+        Public Shared Sub JobTitle(ByVal doc As PrintDocument)
+            Dim t As Type = GetType(PrintDocument).Assembly.GetType("System.Drawing.Printing.PrintingServicesUnix")
+            If t Is Nothing Then Exit Sub
+            Dim jobs As Collections.Hashtable = t.GetField("doc_info", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            For Each k As Object In jobs.Keys
+                ' The record is a structure, boxed: held as ValueType, Visual Basic changes the box itself.
+                Dim j As ValueType = jobs(k)
+                If j.GetType().GetField("title").GetValue(j) Is Nothing Then j.GetType().GetField("title").SetValue(j, doc.DocumentName)
+            Next
+        End Sub
 
         ' The print area (or the file's, or the cells in use), each range fitted to the page when
         ' asked (on as many pages tall as SetPrintScale said), else at PrintScale, cut into pages by
@@ -138,7 +153,10 @@ Namespace AxVCF150
             For Each c As Single() In cols
                 c(1) += x0
             Next
-            DrawCells(g, pg.S, rows, cols, PrintGridLines, pg.Scale * fk)
+            ' Text shrinks with a page fitted smaller but isn't blown up with one fitted larger (the
+            ' overnight month and quarter pages, whose columns are narrowed): it keeps the size it has
+            ' beside the cells on screen.
+            DrawCells(g, pg.S, rows, cols, PrintGridLines, Math.Min(pg.Scale, 1) * fk)
         End Sub
 
     End Class
