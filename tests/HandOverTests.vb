@@ -49,25 +49,8 @@ Public Class HandOverTests
                      ' As a window manager gives the focus to each window as it opens.
                      AppActivate("Kansas Child Support Calculator")
                      AppActivate(m.Text)
-                     Using a As New DialogAnswerer(Function(f, s)
-                                                       If TypeOf f Is frmScheduleType Then
-                                                           Dim st As frmScheduleType = f
-                                                           st.Option2(0).Checked = True
-                                                           st.Command1(0).PerformClick()
-                                                       ElseIf TypeOf f Is frmAddChild Then
-                                                           Dim ac As frmAddChild = f
-                                                           ac.txtChildName.Text = "Anna"
-                                                           ac.dtChildAge.Text = "1/2/2015"
-                                                           ac.cmdOK.PerformClick()
-                                                       Else
-                                                           Return DialogResult.OK
-                                                       End If
-                                                       Return DialogResult.None
-                                                   End Function)
-                         m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
-                     End Using
+                     Dim kid As frmPTMainForm = NewFamily(m, 0, "Anna")(0)
                      ' The first 8 hours of all 14 days to Father: Mother 224 of 336 hours.
-                     Dim kid As frmPTMainForm = m.MdiChildren(0)
                      For r As Integer = 7 To 14
                          For c As Integer = 3 To 16
                              kid.DisplayF1Book.TextRC(r, c) = "F"

@@ -16,37 +16,6 @@ Public Class HolidayTests
         Return l
     End Function
 
-    ' File > New, Overnights, with the first child; then Children > Add a Child for each further name.
-    Private Shared Sub NewOvernightFamily(ByVal m As MDIForm1, ByVal ParamArray names() As String)
-        NewFamily(m, 1, names)
-    End Sub
-
-    ' File > New of the kind (Option2 index: 1 overnight, 2 52-week hourly) with the first child;
-    ' then Children > Add a Child for each further name.
-    Private Shared Sub NewFamily(ByVal m As MDIForm1, ByVal iKind As Integer, ByVal ParamArray names() As String)
-        Dim q As New Queue(Of String)(names)
-        Using a As New DialogAnswerer(Function(f, s)
-                                          If TypeOf f Is frmScheduleType Then
-                                              Dim st As frmScheduleType = f
-                                              st.Option2(iKind).Checked = True
-                                              st.Command1(0).PerformClick()
-                                          ElseIf TypeOf f Is frmAddChild Then
-                                              Dim ac As frmAddChild = f
-                                              ac.txtChildName.Text = q.Dequeue()
-                                              ac.dtChildAge.Text = "1/1/2015"
-                                              ac.cmdOK.PerformClick()
-                                          Else
-                                              Return DialogResult.OK
-                                          End If
-                                          Return DialogResult.None
-                                      End Function)
-            m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
-            For i As Integer = 1 To names.Length - 1
-                m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
-            Next
-        End Using
-    End Sub
-
     ' Children > Change Year: the year typed into its input box, and Yes to resetting the notes.
     Private Shared Sub ChangeYear(ByVal m As MDIForm1, ByVal sYear As String)
         Using a As New DialogAnswerer(Function(f, s)
@@ -134,7 +103,7 @@ Public Class HolidayTests
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     NewOvernightFamily(m, "Anna")
+                     NewFamily(m, 1, "Anna")
                      ChangeYear(m, "2025")
                      Dim shown As New List(Of String)
                      OpenHolidays(m, Sub(h)
@@ -163,7 +132,7 @@ Public Class HolidayTests
                                                                          h.txtFamHolName(0).Text, h.gtFamStartDate(0).Text, h.chkFamInclude(0).CheckState,
                                                                          h.txtUDHolName(0).Text, h.gtUDStartDate(0).Text, h.gtUDEndDate(0).Text, h.chkUDInclude(0).CheckState)
                  Try
-                     NewOvernightFamily(m, "Anna")
+                     NewFamily(m, 1, "Anna")
                      Dim sSaved As String = "", sBefore As String = "", sOpened As String = ""
                      OpenHolidays(m, Sub(h)
                                          h.chkNatHolInclude(6).CheckState = CheckState.Unchecked
@@ -202,7 +171,7 @@ Public Class HolidayTests
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     NewOvernightFamily(m, "Anna", "Ben")
+                     NewFamily(m, 1, "Anna", "Ben")
                      Dim iYear As Integer = CInt(OVModule.getCurrentYear())
                      OpenHolidays(m, Sub(h)
                                          EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear)
@@ -230,7 +199,7 @@ Public Class HolidayTests
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     NewOvernightFamily(m, "Anna")
+                     NewFamily(m, 1, "Anna")
                      Dim bStillOpen As Boolean = False
                      Dim seen = OpenHolidays(m, Sub(h)
                                                     EnterUserHoliday(h, sStart, sEnd)
@@ -253,7 +222,7 @@ Public Class HolidayTests
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     NewOvernightFamily(m, "Anna")
+                     NewFamily(m, 1, "Anna")
                      Dim iYear As Integer = CInt(OVModule.getCurrentYear())
                      OpenHolidays(m, Sub(h)
                                          EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear, 11)    ' U12
@@ -308,7 +277,7 @@ Public Class HolidayTests
                  Directory.CreateDirectory(sDir)
                  Dim sFile As String = Path.Combine(sDir, "camp.bhf")
                  Try
-                     NewOvernightFamily(m, "Anna")
+                     NewFamily(m, 1, "Anna")
                      Dim sAfterSave As String = "", sAfterOpen As String = ""
                      OpenHolidays(m, Sub(h)
                                          EnterUserHoliday(h, "7/14/2025", "7/16/2025")

@@ -7,38 +7,9 @@ Imports PT.My
 ''' </summary>
 Public Class OvernightTests
 
-    ' Answers the dialogs of a new overnight family: the schedule kind (Overnights) and each child's
-    ' name in turn, each form once.
-    Private Shared Function Answers(ByVal names As Queue(Of String)) As DialogAnswerer
-        Dim handled As New HashSet(Of Form)
-        Return New DialogAnswerer(Function(f, s)
-                                      If handled.Contains(f) Then Return DialogResult.None
-                                      If TypeOf f Is frmScheduleType Then
-                                          handled.Add(f)
-                                          Dim st As frmScheduleType = f
-                                          st.Option2(1).Checked = True
-                                          st.Command1(0).PerformClick()
-                                      ElseIf TypeOf f Is frmAddChild Then
-                                          handled.Add(f)
-                                          Dim ac As frmAddChild = f
-                                          ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
-                                          ac.cmdOK.PerformClick()
-                                      Else
-                                          Return DialogResult.OK
-                                      End If
-                                      Return DialogResult.None
-                                  End Function)
-    End Function
-
     ' File > New, Overnights, with the first child; then Children > Add a Child for each further name.
     Private Shared Function NewFamily(ByVal m As MDIForm1, ByVal ParamArray names() As String) As frmPTANNUALForm()
-        Using a = Answers(New Queue(Of String)(names))
-            m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
-            For i As Integer = 1 To names.Length - 1
-                m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
-            Next
-        End Using
-        Return names.Select(Function(s) m.MdiChildren.Cast(Of frmPTANNUALForm)().Single(Function(c) c.Text = s)).ToArray()
+        Return UiSetup.NewFamily(m, 1, names).Cast(Of frmPTANNUALForm)().ToArray()
     End Function
 
     ' A left click on the calendar cell, through the grid's own mouse events.

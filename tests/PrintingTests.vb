@@ -21,33 +21,6 @@ Public Class PrintingTests
         Public Seen As String
     End Class
 
-    ' File > New of a kind (1 two-week hourly, 2 overnight, 3 52-week hourly) with the first
-    ' child, then Children > Add a Child for each further name.
-    Private Shared Function NewFamily(ByVal m As MDIForm1, ByVal kind As Integer, ByVal ParamArray names() As String) As Form()
-        Dim q As New Queue(Of String)(names)
-        Using a As New DialogAnswerer(Function(f, s)
-                                          If TypeOf f Is frmScheduleType Then
-                                              Dim st As frmScheduleType = f
-                                              st.Option2(kind - 1).Checked = True
-                                              st.Command1(0).PerformClick()
-                                          ElseIf TypeOf f Is frmAddChild Then
-                                              Dim ac As frmAddChild = f
-                                              ac.txtChildName.Text = q.Dequeue()
-                                              ac.dtChildAge.Text = "1/1/2015"
-                                              ac.cmdOK.PerformClick()
-                                          Else
-                                              Return DialogResult.OK
-                                          End If
-                                          Return DialogResult.None
-                                      End Function)
-            m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
-            For i As Integer = 1 To names.Length - 1
-                m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
-            Next
-        End Using
-        Return names.Select(Function(s) m.MdiChildren.Single(Function(c) c.Text = s)).ToArray()
-    End Function
-
     ' File > Print: once frmPrinting has loaded, setup sets its boxes, then the button is clicked
     ' (0 Print, 2 Print Blank Schedule; 1 only closes it with Cancel). Each preview is rendered and
     ' closed; readOpen reads the program while the preview is open. Message boxes go to seen.
@@ -142,7 +115,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     Dim kids As frmPTMainForm() = NewFamily(m, 1, "Anna", "Ben", "Cleo").Cast(Of frmPTMainForm)().ToArray()
+                     Dim kids As frmPTMainForm() = NewFamily(m, 0, "Anna", "Ben", "Cleo").Cast(Of frmPTMainForm)().ToArray()
                      ' Anna's first 8 hours of the 14 days to Father.
                      For r As Integer = 7 To 14
                          For c As Integer = 3 To 16
@@ -186,7 +159,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     Dim kids = NewFamily(m, 1, "Anna", "Ben")
+                     Dim kids = NewFamily(m, 0, "Anna", "Ben")
                      ' The children's rows shown, each time the dialog opens; Cancel closes it.
                      Dim rows As New List(Of String)
                      Dim readRows As Action(Of frmPrinting) = Sub(fp) rows.Add(String.Join(",", Enumerable.Range(1, 6).Where(Function(i) fp.Check1(i).Visible).Select(Function(i) fp.Label3(i).Text)))
@@ -213,7 +186,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     NewFamily(m, 1, "Anna")
+                     NewFamily(m, 0, "Anna")
                      Assert.Equal(0, InkInTopInch(Render(ModPTC.CoverPageDocument(1))(0)))
                      Using a As New DialogAnswerer(Function(f, s)
                                                        If Not TypeOf f Is frmPageSetup Then Return DialogResult.OK
@@ -245,7 +218,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     NewFamily(m, 2, "Anna")
+                     NewFamily(m, 1, "Anna")
                      ' A month a page: the 12 month ranges of the year, each fitted to a page.
                      Dim p = PrintThroughDialog(m, Sub(fp)
                                                 Ticks(1)(fp)
@@ -277,7 +250,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     Dim kids = NewFamily(m, 3, "Anna", "Ben")
+                     Dim kids = NewFamily(m, 2, "Anna", "Ben")
                      Dim anna As frmHrlyAnnual = kids(0)
                      ' The first 8 hours of fortnight 1's 14 days to Father: 112 of its 336 hours.
                      anna.Activate()
@@ -313,7 +286,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     Dim kids = NewFamily(m, 3, "Anna", "Ben")
+                     Dim kids = NewFamily(m, 2, "Anna", "Ben")
                      CType(kids(1), frmHrlyAnnual).Check1(5).Checked = True
                      Dim states(2) As CheckState
                      Dim seen As New List(Of String)
@@ -340,7 +313,7 @@ Public Class PrintingTests
                  Dim m As MDIForm1 = OpenMain()
                  PrintSettings()
                  Try
-                     Dim anna As frmHrlyAnnual = NewFamily(m, 3, "Anna")(0)
+                     Dim anna As frmHrlyAnnual = NewFamily(m, 2, "Anna")(0)
                      Dim seen As New List(Of String)
                      Dim p = PrintThroughDialog(m, Sub(fp)
                                             End Sub, 2, Function() anna.F1Book1.PrintArea, seen)

@@ -7,26 +7,6 @@ Imports PT.My
 ''' </summary>
 Public Class StartupOptionsTests
 
-    ' Answers File > New: the schedule kind (Option2 index 0 = 2-week hourly, 1 = Overnights) and
-    ' each child's name in turn.
-    Private Shared Function NewAnswers(ByVal iKind As Integer, ByVal names As Queue(Of String)) As DialogAnswerer
-        Return New DialogAnswerer(Function(f, s)
-                                      If TypeOf f Is frmScheduleType Then
-                                          Dim st As frmScheduleType = f
-                                          st.Option2(iKind).Checked = True
-                                          st.Command1(0).PerformClick()
-                                      ElseIf TypeOf f Is frmAddChild Then
-                                          Dim ac As frmAddChild = f
-                                          ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
-                                          ac.dtChildAge.Text = "1/2/2015"
-                                          ac.cmdOK.PerformClick()
-                                      Else
-                                          Return DialogResult.OK
-                                      End If
-                                      Return DialogResult.None
-                                  End Function)
-    End Function
-
     ' Sub Main's first-run gate (ModPTC.6.vb): NoOneTime "1" and AtrnyName never saved.
     Private Shared Function FirstRunGateOpen() As Boolean
         Dim sVersion As String = ModPTC.Get_sVersion()
@@ -114,7 +94,7 @@ Public Class StartupOptionsTests
                  ClearSettings()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     Using a = NewAnswers(1, New Queue(Of String)({"Anna"}))
+                     Using a = NewFamilyAnswers(1, New Queue(Of String)({"Anna"}))
                          m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
                      End Using
                      Dim anna As frmPTANNUALForm = m.MdiChildren.Cast(Of frmPTANNUALForm)().Single()
@@ -154,7 +134,7 @@ Public Class StartupOptionsTests
                  ClearSettings()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     Using a = NewAnswers(1, New Queue(Of String)({"Anna"}))
+                     Using a = NewFamilyAnswers(1, New Queue(Of String)({"Anna"}))
                          m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
                      End Using
                      Dim anna As frmPTANNUALForm = m.MdiChildren.Cast(Of frmPTANNUALForm)().Single()
@@ -221,7 +201,7 @@ Public Class StartupOptionsTests
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
                  Try
-                     Using a = NewAnswers(0, New Queue(Of String)({"Anna", "Ben", "Cleo"}))
+                     Using a = NewFamilyAnswers(0, New Queue(Of String)({"Anna", "Ben", "Cleo"}))
                          m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
                          m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
                          m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)

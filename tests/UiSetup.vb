@@ -77,6 +77,43 @@ Friend Module UiSetup
         ModPTC.gbChild4Exist = False : ModPTC.gbChild5Exist = False : ModPTC.gbChild6Exist = False
     End Sub
 
+    ''' <summary>
+    ''' Answers File > New and Children > Add a Child: the schedule kind (frmScheduleType's Option2
+    ''' index: 0 2-week hourly, 1 overnight, 2 52-week hourly) and each child's name in turn, born
+    ''' 1/2/2015; any other message OK.
+    ''' </summary>
+    Friend Function NewFamilyAnswers(ByVal iKind As Integer, ByVal names As Queue(Of String)) As DialogAnswerer
+        Return New DialogAnswerer(Function(f, s)
+                                      If TypeOf f Is frmScheduleType Then
+                                          Dim st As frmScheduleType = f
+                                          st.Option2(iKind).Checked = True
+                                          st.Command1(0).PerformClick()
+                                      ElseIf TypeOf f Is frmAddChild Then
+                                          Dim ac As frmAddChild = f
+                                          ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
+                                          ac.dtChildAge.Text = "1/2/2015"
+                                          ac.cmdOK.PerformClick()
+                                      Else
+                                          Return DialogResult.OK
+                                      End If
+                                      Return DialogResult.None
+                                  End Function)
+    End Function
+
+    ''' <summary>
+    ''' File > New of the kind (as NewFamilyAnswers) with the first child, then Children > Add a Child
+    ''' for each further name; returns their windows in that order.
+    ''' </summary>
+    Friend Function NewFamily(ByVal m As MDIForm1, ByVal iKind As Integer, ByVal ParamArray names() As String) As Form()
+        Using a = NewFamilyAnswers(iKind, New Queue(Of String)(names))
+            m.mnuNew_Click(m.mnuNew, EventArgs.Empty)
+            For i As Integer = 1 To names.Length - 1
+                m.mnuAddChild_Click(m.mnuAddChild, EventArgs.Empty)
+            Next
+        End Using
+        Return names.Select(Function(s) m.MdiChildren.Single(Function(c) c.Text = s)).ToArray()
+    End Function
+
     ''' <summary>Removes the program's saved settings, so a test starts as a first run.</summary>
     Public Sub ClearSettings()
         Try
