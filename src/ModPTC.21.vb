@@ -45,7 +45,8 @@ ErrDetermineRegistrationStatus:
     ''' Checks the installation record of the install type DetermineRegistrationStatus found.
     ''' No setting passes it alone: a trial needs the licence component's hidden install date, a
     ''' time-based install its CheckTValid, a licensed install an order the licence database
-    ''' matched (gsMasterOrderNumber set) and that has not expired. d gets the install date (trial, time-based) or the expiry date.
+    ''' matched (gsMasterOrderNumber set) and that has not expired. d gets the install date (trial,
+    ''' time-based) or the expiry date.
     ''' certStat: -1 no installation record (or an unknown install type); 7 the record is there but
     ''' the licence component, the licence database or the thin-client file did not confirm it.
     ''' On True: 1 EVALUATION, 2 TIMEBASED, 3 STANDALONE, 4 NETWORK, 5 THINCLIENT, 6 CASEBASED.
