@@ -256,28 +256,16 @@ Public Class StartupOptionsTests
     Public Sub OpenOptionNewRunsFileNewAndCancelJustCloses(ByVal bNew As Boolean, ByVal iChildren As Integer)
         OnUi(Sub()
                  Dim m As MDIForm1 = OpenMain()
-                 Dim names As New Queue(Of String)({"Anna"})
+                 Dim family = NewFamilyAnswer(0, New Queue(Of String)({"Anna"}))
                  Dim bClicked As Boolean = False
                  Try
                      Using a As New DialogAnswerer(Function(f, s)
-                                                       If TypeOf f Is frmOpenOption Then
-                                                           ' New opens further dialogs: clicked once, after this tick.
-                                                           Dim oo As frmOpenOption = f
-                                                           If bClicked Then Return DialogResult.None
-                                                           bClicked = True
-                                                           f.BeginInvoke(Sub() If bNew Then oo.cmdNew.PerformClick() Else oo.cmdCancel.PerformClick())
-                                                       ElseIf TypeOf f Is frmScheduleType Then
-                                                           Dim st As frmScheduleType = f
-                                                           st.Option2(0).Checked = True
-                                                           st.Command1(0).PerformClick()
-                                                       ElseIf TypeOf f Is frmAddChild Then
-                                                           Dim ac As frmAddChild = f
-                                                           ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
-                                                           ac.dtChildAge.Text = "1/2/2015"
-                                                           ac.cmdOK.PerformClick()
-                                                       Else
-                                                           Return DialogResult.OK
-                                                       End If
+                                                       If Not TypeOf f Is frmOpenOption Then Return family(f, s)
+                                                       ' New opens further dialogs: clicked once, after this tick.
+                                                       Dim oo As frmOpenOption = f
+                                                       If bClicked Then Return DialogResult.None
+                                                       bClicked = True
+                                                       f.BeginInvoke(Sub() If bNew Then oo.cmdNew.PerformClick() Else oo.cmdCancel.PerformClick())
                                                        Return DialogResult.None
                                                    End Function)
                          MyProject.Forms.frmOpenOption.ShowDialog()

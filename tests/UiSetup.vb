@@ -83,21 +83,26 @@ Friend Module UiSetup
     ''' 1/2/2015; any other message OK.
     ''' </summary>
     Friend Function NewFamilyAnswers(ByVal iKind As Integer, ByVal names As Queue(Of String)) As DialogAnswerer
-        Return New DialogAnswerer(Function(f, s)
-                                      If TypeOf f Is frmScheduleType Then
-                                          Dim st As frmScheduleType = f
-                                          st.Option2(iKind).Checked = True
-                                          st.Command1(0).PerformClick()
-                                      ElseIf TypeOf f Is frmAddChild Then
-                                          Dim ac As frmAddChild = f
-                                          ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
-                                          ac.dtChildAge.Text = "1/2/2015"
-                                          ac.cmdOK.PerformClick()
-                                      Else
-                                          Return DialogResult.OK
-                                      End If
-                                      Return DialogResult.None
-                                  End Function)
+        Return New DialogAnswerer(NewFamilyAnswer(iKind, names))
+    End Function
+
+    ''' <summary>The answer NewFamilyAnswers gives, for an answerer that also answers other dialogs.</summary>
+    Friend Function NewFamilyAnswer(ByVal iKind As Integer, ByVal names As Queue(Of String)) As Func(Of Form, String, DialogResult)
+        Return Function(f, s)
+                   If TypeOf f Is frmScheduleType Then
+                       Dim st As frmScheduleType = f
+                       st.Option2(iKind).Checked = True
+                       st.Command1(0).PerformClick()
+                   ElseIf TypeOf f Is frmAddChild Then
+                       Dim ac As frmAddChild = f
+                       ac.txtChildName.Text = If(names.Count > 0, names.Dequeue(), "")
+                       ac.dtChildAge.Text = "1/2/2015"
+                       ac.cmdOK.PerformClick()
+                   Else
+                       Return DialogResult.OK
+                   End If
+                   Return DialogResult.None
+               End Function
     End Function
 
     ''' <summary>
