@@ -304,8 +304,8 @@ proc_err:
     End Sub
 
     ''' <summary>
-    ''' Returns the Gregorian date of 12/11 in the Hijri year containing 1 January of nYear. Any
-    ''' error returns the default Date, 1 January 0001.
+    ''' Returns the Gregorian date of 11 Dhu al-Hijjah (11/12, day first as ar-SA reads) in the
+    ''' Hijri year containing 1 January of nYear. Any error returns the default Date, 1 January 0001.
     ''' </summary>
     Public Function GetIslamicEidAdhaDate(ByRef nYear As Short) As Date
         On Error GoTo proc_err
@@ -316,7 +316,7 @@ proc_err:
         strCurrdate = ("1/1/" & yrforcal)
         ConvertDateFromGregorianToHijri(strCurrdate, strhijridate)
         strIslamicYear = Right(strhijridate, 4)
-        strhijridate = ("12/11/" & strIslamicYear)
+        strhijridate = ("11/12/" & strIslamicYear)
         ' strIslamicYear is reused here to receive the Gregorian result.
         ConvertDateFromHijriToGregorian(strIslamicYear, strhijridate)
         GetIslamicEidAdhaDate = CDate(strIslamicYear)
@@ -325,7 +325,7 @@ proc_err:
 proc_err:
     End Function
     ''' <summary>
-    ''' The same as GetIslamicEidAdhaDate but for 10/1. Errors likewise return 1 January 0001.
+    ''' The same as GetIslamicEidAdhaDate but for 1 Shawwal (1/10). Errors likewise return 1 January 0001.
     ''' </summary>
     Public Function GetIslamicEidFitrDate(ByRef nYear As Short) As Date
 
@@ -338,7 +338,7 @@ proc_err:
         strCurrdate = ("1/1/" & CStr(yrforcal))
         ConvertDateFromGregorianToHijri(strCurrdate, strIslamicYear)
         strIslamicYear = Right(strIslamicYear, 4)
-        strIslamicYear = ("10/1/" & strIslamicYear)
+        strIslamicYear = ("1/10/" & strIslamicYear)
         ConvertDateFromHijriToGregorian(strCurrdate, strIslamicYear)
         GetIslamicEidFitrDate = CDate(strCurrdate)
         Exit Function

@@ -173,7 +173,9 @@ Public Class HolidayTests
                  Try
                      NewFamily(m, 1, "Anna", "Ben")
                      Dim iYear As Integer = CInt(OVModule.getCurrentYear())
+                     Dim sEid As String = ""
                      OpenHolidays(m, Sub(h)
+                                         sEid = h.lblRelIslaHolDate(0).Text & " " & h.lblRelIslaHolDate(1).Text
                                          EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear)
                                          h.Command1(1).PerformClick()    ' Apply
                                      End Sub)
@@ -184,6 +186,11 @@ Public Class HolidayTests
                          ' Kept in the child's workbook (row U1 of the holiday sheet), which the family file saves.
                          Assert.Equal("Camp week", child.F1Book1.TextSRC(5, 37, 3))
                          Assert.Equal("1", child.F1Book1.TextSRC(5, 37, 6))
+                         ' The Islamic dates the window showed before this first Apply are those the calendars get.
+                         child.F1Book1.Selection = child.F1Book1.DefinedName("I1START")
+                         Dim sAdha As String = Date.FromOADate(child.F1Book1.CtlText)
+                         child.F1Book1.Selection = child.F1Book1.DefinedName("I2START")
+                         Assert.Equal(sAdha & " " & Date.FromOADate(child.F1Book1.CtlText), sEid)
                      Next
                      Assert.StartsWith("Mother Avg ParentingTime = ", m.StatusBar1.Text)
                  Finally
