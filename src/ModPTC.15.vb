@@ -125,7 +125,7 @@ Partial Module ModPTC
             rowheight = VB6.TwipsPerPixelY()
             colWidth = VB6.TwipsPerPixelX()
             For i = MinCol To MaxCol Step 1
-                currentForm.DisplayF2book2.set_ColWidth(i, CShort((CType(currentForm.DisplayF2book2, System.Windows.Forms.Control).Width * colWidth) / (ColCount + 0.1) * 1))
+                currentForm.DisplayF2book2.set_ColWidthTwips(i, CShort((CType(currentForm.DisplayF2book2, System.Windows.Forms.Control).Width * colWidth) / (ColCount + 0.1) * 1))
             Next i
 
             For i = MinRow To MaxRow Step 1
