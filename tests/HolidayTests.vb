@@ -187,10 +187,7 @@ Public Class HolidayTests
                          Assert.Equal("Camp week", child.F1Book1.TextSRC(5, 37, 3))
                          Assert.Equal("1", child.F1Book1.TextSRC(5, 37, 6))
                          ' The Islamic dates the window showed before this first Apply are those the calendars get.
-                         child.F1Book1.Selection = child.F1Book1.DefinedName("I1START")
-                         Dim sAdha As String = Date.FromOADate(child.F1Book1.CtlText)
-                         child.F1Book1.Selection = child.F1Book1.DefinedName("I2START")
-                         Assert.Equal(sAdha & " " & Date.FromOADate(child.F1Book1.CtlText), sEid)
+                         Assert.Equal(OvernightTests.NamedDate(child, "I1START") & " " & OvernightTests.NamedDate(child, "I2START"), sEid)
                      Next
                      Assert.StartsWith("Mother Avg ParentingTime = ", m.StatusBar1.Text)
                  Finally

@@ -148,7 +148,7 @@ Public Class OvernightTests
     Private Const sConfirm As String = "This action will reset all Notes and Exchange Times to blank." & vbCrLf & "Do you want to continue?"
 
     ' The value of a one-cell defined name (a holiday date) as a date.
-    Private Shared Function NamedDate(ByVal child As frmPTANNUALForm, ByVal sName As String) As Date
+    Friend Shared Function NamedDate(ByVal child As frmPTANNUALForm, ByVal sName As String) As Date
         child.F1Book1.Selection = sName
         Return Date.FromOADate(child.F1Book1.Number)
     End Function
