@@ -73,6 +73,7 @@ GetSettingError:
             sSecurity.bInheritHandle = True
             lRetVal = RegCreateKeyEx(HKEY_LOCAL_MACHINE, sRegBCFValue, 0, vbNullString, 0, KEY_ALL_ACCESS, sSecurity, lngX, lThrowawayLong)
             If lRetVal = NO_ERROR Then
+                Call RegCloseKey(lngX)
                 lRetVal = RegOpenKeyEx(HKEY_LOCAL_MACHINE, REGSTRING, 0, KEY_ALL_ACCESS, phkResult)
             End If
         Else
@@ -366,6 +367,7 @@ PutUpdatesToRegistryExit:
         Exit Function
 PutUpdatesToRegistryError:
         Call writeLogItem("ERROR in PutUpdatesToRegistry:" & Err.Number & Err.Description, False)
+        If lFileHandle <> 0 Then FileClose(lFileHandle)
         Resume PutUpdatesToRegistryExit
     End Function
     Function GetAppPath() As String
