@@ -293,7 +293,7 @@ ErrorCode:
                 Else 'iArgNum=3
                     sArg3 = sArg3 & cTempChar
                 End If
-            Else
+            ElseIf bInQuotes Then
                 bInQuotes = False
                 If iArgNum = 1 Then
                     iArgNum = 2
@@ -414,6 +414,7 @@ ErrorCode:
         lCbData = Len(sReturnVal)
 
         lRetVal = RegQueryValueEx(hKey, vbNullString, 0, lType, sReturnVal, lCbData)
+        RegCloseKey(hKey)
         sEXEpath = Left(sReturnVal, lCbData - 1)
         'to ensure directory path is valid
         sFileExe = Dir(sEXEpath & "\" & sAppName)
