@@ -62,7 +62,7 @@ Friend Class JewishCalendar
 			Dim temp As Integer
 			
 			' Spring holidays fall within hyear itself.
-			temp = HebrewDatetoAD(12, 14, hyear)
+			temp = HebrewDatetoAD(LastMonthOfHebrewYear(hyear), 14, hyear)
 			ADtoGregorianDate(temp, month_Renamed, day_Renamed, year_Renamed)
 			Purim = DateSerial(year_Renamed, month_Renamed, day_Renamed)
         End Get
