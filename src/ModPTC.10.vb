@@ -189,7 +189,7 @@ Partial Module ModPTC
                 Case "F"
                   sCellText = frmCurForm.DisplayF1Book.TextRC(iROW, iCOL)
                   If sCellText = "M" Then
-                    frmCurForm.F1Book1.TextRC(iROW, iCOL) = "F"
+                    frmCurForm.DisplayF1Book.TextRC(iROW, iCOL) = "F"
                     If gbScheduleType = PTCScheduleType.AH Then
                       ' The cell is recoloured before the fortnight array is reset for the new
                       ' code.
@@ -205,7 +205,7 @@ Partial Module ModPTC
                 Case "M"
                   sCellText = frmCurForm.DisplayF1Book.TextRC(iROW, iCOL)
                   If sCellText = "F" Then
-                    frmCurForm.F1Book1.TextRC(iROW, iCOL) = "M"
+                    frmCurForm.DisplayF1Book.TextRC(iROW, iCOL) = "M"
                     If gbScheduleType = PTCScheduleType.AH Then
                       iOVCode = CShort(frmCurForm.Text1.Text)
                       SetCellColor(("M"), frmCurForm.DisplayF1Book, iROW, iCOL, cellLock, sPrevID_for_Clm,
