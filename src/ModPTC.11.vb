@@ -40,6 +40,8 @@ Partial Module ModPTC
         gbTemp = False
 
         Dim CurSheet As Integer
+        Dim bWriting As Boolean = False
+        Dim bWriteFailed As Boolean = False
 
         sNotes = Get_sVersion()
         sFooter = Get_sFullVersionName()
@@ -110,6 +112,7 @@ Partial Module ModPTC
         End If
         iFree = FreeFile()
         FileClose()
+        bWriting = True
         FileOpen(iFree, strInFN, OpenMode.Output)
         MDIForm1.GetNumberMDIChildren()
 
@@ -238,10 +241,16 @@ Partial Module ModPTC
         End If
 
         FileClose(iFree)
+        bWriting = False
+
+        If bWriteFailed Then
+            MsgBox("Unable to save " & strInFN, MsgBoxStyle.Exclamation, sFooter & "File Save")
+            Exit Sub
+        End If
 
         System.Windows.Forms.Application.DoEvents()
 
-        MDIForm1.Text = My.Application.Info.Title & "  -  " & MDIForm1.CommonDialog1Open.FileName
+        MDIForm1.Text = My.Application.Info.Title & "  -  " & strInFN
 
         ' Function call to manage file list in registry
         PTfilelistmanage(strInFN, MDIForm1)
@@ -272,6 +281,7 @@ Partial Module ModPTC
 
         Exit Sub
 L2:
+        If bWriting Then bWriteFailed = True
         Resume Next
     End Sub
     Public Sub SetToParent(ByRef frmCurForm As frmPTMainForm, ByRef sLabel As String)
