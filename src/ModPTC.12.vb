@@ -329,7 +329,7 @@ Partial Module ModPTC
 
             'calculate percentages
             On Error Resume Next
-            If gbScheduleType = 2 Then
+            If gbScheduleType = 2 AndAlso (MomSum + DadSum + OtherSum) <> 0 Then
                 ' Math.Round rounds halves to even, so 42.5 becomes 42. Example with 3 mother and
                 ' 4 father: 42.86 rounds to 43 and 57.14 to 57.
                 MomPercent = Math.Round(MomSum / (MomSum + DadSum + OtherSum) * 100)
