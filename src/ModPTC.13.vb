@@ -81,6 +81,7 @@ Partial Module ModPTC
 						
 						
 						If gbScheduleType = 1 Then
+						ElseIf gbScheduleType = 3 Then
 							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
 						End If
 						
@@ -339,7 +340,7 @@ Partial Module ModPTC
 				' The father's figure is the complement, so the two percentages shown always add
 				' to 100.
 				DadPercentValue = 100 - MomChecksum
-				DadChecksum = ((DadDecimalValue / I) - DadPercentValue)
+				DadChecksum = (((DadDecimalValue / I) * 100) - DadPercentValue)
 			End If
 			
 			' DadChecksum is only written to the log and is never shown.
@@ -574,7 +575,7 @@ Partial Module ModPTC
 		currentForm.F1Book2.MinRow = myRange.StartRow
 		currentForm.F1Book2.MaxRow = myRange.EndRow
 		currentForm.F1Book2.MaxCol = myRange.EndCol
-		currentForm.F1Book2.SetActiveCell(currentForm.DisplayF2book2.MinRow, currentForm.DisplayF2book2.MinCol)
+		currentForm.F1Book2.SetActiveCell(currentForm.F1Book2.MinRow, currentForm.F1Book2.MinCol)
 		currentForm.F1Book2.ShowActiveCell()
 		currentForm.F1Book2.SetSelection(currentForm.F1Book2.MinRow, currentForm.F1Book2.MinCol, currentForm.F1Book2.MaxRow, currentForm.F1Book2.MaxCol)
 		' Leaves the active cell at F1Book2's own top-left bound.
@@ -628,7 +629,7 @@ Partial Module ModPTC
 		currentForm.F1Book2.MinRow = myRange.StartRow
 		currentForm.F1Book2.MaxRow = myRange.EndRow
 		currentForm.F1Book2.MaxCol = myRange.EndCol
-		currentForm.F1Book2.SetActiveCell(currentForm.DisplayF2book2.MinRow, currentForm.DisplayF2book2.MinCol)
+		currentForm.F1Book2.SetActiveCell(currentForm.F1Book2.MinRow, currentForm.F1Book2.MinCol)
 		currentForm.F1Book2.ShowActiveCell()
 		currentForm.F1Book2.SetSelection(currentForm.F1Book2.MinRow, currentForm.F1Book2.MinCol, currentForm.F1Book2.MaxRow, currentForm.F1Book2.MaxCol)
 		currentForm.F1Book2.SetActiveCell(currentForm.F1Book2.MinRow, currentForm.F1Book2.MinCol)
