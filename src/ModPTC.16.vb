@@ -124,9 +124,9 @@ Partial Module ModPTC
                         ' Without a usable report year, the current calendar year is used.
                         dFrom = CDate("1/1/" & CStr(Year(Now)))
                     End If
-                    ' The window is dFrom plus 364 days. From January 1 of a 365-day year it ends
-                    ' on December 31.
-                    dTo = DateAdd(Microsoft.VisualBasic.DateInterval.Day, 364, dFrom)
+                    ' The window ends the day before the same date one year later. From January 1
+                    ' it ends on December 31.
+                    dTo = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -1, DateAdd(Microsoft.VisualBasic.DateInterval.Year, 1, dFrom))
 
                     'Extract ONLY the UD Holidays from the new holiday arrays
                     If modHolidays.Extract_OVUD_HolidaysIntoArray(children, IncludedOVUDHolidays, dFrom, dTo) Then
@@ -609,9 +609,9 @@ MyError:
         curItem = 0
         TimeAdded = TimeOfDay
 
-        ' Arrays of one or two entries are left as they are and still return True.
-        If (UBound(MyHolidayArray) > LBound(MyHolidayArray) + 1) Then
-            'this comparision only works if there are at least 3 people in the array
+        ' An array of one entry is left as it is and still returns True.
+        If (UBound(MyHolidayArray) > LBound(MyHolidayArray)) Then
+            'this comparision only works if there are at least 2 people in the array
             For i = UBound(MyHolidayArray) To LBound(MyHolidayArray) + 1 Step -1
 
                 ' Each pass carries the latest date seen so far up to position i, so the unsorted
@@ -696,9 +696,9 @@ MyError:
         SortIncludedAHHolidayArray = False
         curItem = 0
         TimeAdded = TimeOfDay
-        ' Arrays of one or two entries are left as they are and still return True.
-        If (UBound(MyHolidayArray) > LBound(MyHolidayArray) + 1) Then
-            'this comparision only works if there are at least 3 people in the array
+        ' An array of one entry is left as it is and still returns True.
+        If (UBound(MyHolidayArray) > LBound(MyHolidayArray)) Then
+            'this comparision only works if there are at least 2 people in the array
             For i = UBound(MyHolidayArray) To LBound(MyHolidayArray) + 1 Step -1
 
                 For i2 = LBound(MyHolidayArray) + 1 To i
