@@ -86,6 +86,7 @@ Partial Module ModPTC
             sChildName = frmAddChild1.txtChildName.Text
             If sChildName = "" Then
                 gbCANCEL = True
+                frmAddChild1.Dispose()
                 GoTo SHORT_CIRCUIT
             End If
             If IsDate(frmAddChild1.dtChildAge.Text) Then
@@ -99,6 +100,7 @@ Partial Module ModPTC
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         System.Windows.Forms.Application.DoEvents()
         frmAddChild1.Close()
+        frmAddChild1.Dispose()
         ' *** set the Current child program data file names
         ' first get the name from the applicastion start-up from which we will copy
         sCurHAProgFile1 = My.Application.Info.DirectoryPath & "\" & "PTHADATA1.PTD"
@@ -146,13 +148,21 @@ Partial Module ModPTC
         MDIForm1.StatusBar1.Text = sChildName & " is being added."
         System.Windows.Forms.Application.DoEvents()
         gbINITIALFORMLOAD = True
-        ' All six forms are constructed, but only the one matching iChildNum is set up and shown.
-        Dim oPTChild1Frm As New frmHrlyAnnual
-        Dim oPTChild2Frm As New frmHrlyAnnual
-        Dim oPTChild3Frm As New frmHrlyAnnual
-        Dim oPTChild4Frm As New frmHrlyAnnual
-        Dim oPTChild5Frm As New frmHrlyAnnual
-        Dim oPTChild6Frm As New frmHrlyAnnual
+        ' Only the form matching iChildNum is constructed, set up and shown.
+        Dim oPTChild1Frm As frmHrlyAnnual
+        Dim oPTChild2Frm As frmHrlyAnnual
+        Dim oPTChild3Frm As frmHrlyAnnual
+        Dim oPTChild4Frm As frmHrlyAnnual
+        Dim oPTChild5Frm As frmHrlyAnnual
+        Dim oPTChild6Frm As frmHrlyAnnual
+        Select Case iChildNum
+            Case 1 : oPTChild1Frm = New frmHrlyAnnual
+            Case 2 : oPTChild2Frm = New frmHrlyAnnual
+            Case 3 : oPTChild3Frm = New frmHrlyAnnual
+            Case 4 : oPTChild4Frm = New frmHrlyAnnual
+            Case 5 : oPTChild5Frm = New frmHrlyAnnual
+            Case 6 : oPTChild6Frm = New frmHrlyAnnual
+        End Select
 
         gbINITIALFORMLOAD = False
         Dim IFortnightIndex As Short
