@@ -439,8 +439,9 @@ ReSetAnHrlyDateinF1book_Err:
 
         For nIndex = 1 To 26
             ' Each block's 24 x 14 cells in columns B..O of sheet 1 are copied from the rows
-            ' starting at the display row to the rows starting at the array row.
-            nArrayULC = GetHAADisplayUpperLeftCell(CShort(nIndex))
+            ' starting at the display row to the rows starting at the array row. Blocks run
+            ' 2..26 and then 1, because block 1's array rows overlap block 2's display rows.
+            nArrayULC = GetHAADisplayUpperLeftCell(CShort(nIndex Mod 26 + 1))
 
             'GET THE CURRENT SHEET NUMBER*********************************
             Dim nCurrentSheet As Integer
@@ -460,7 +461,7 @@ ReSetAnHrlyDateinF1book_Err:
             '**********************************************************************************
 
             'PUT THE TEMP ARRAY INTO THE FORTNIGHT ARRAY******************************
-            nArrayULC = GetHAArrayUpperLeftCell(CShort(nIndex))
+            nArrayULC = GetHAArrayUpperLeftCell(CShort(nIndex Mod 26 + 1))
 
             For Y = 1 To 14
                 For X = 0 To 23
@@ -695,10 +696,9 @@ AHCalendarPages_Fix:
                         aAllChildHolidays(nMainIndex, Index).HolidayName = frmTempChild.F1Book1.TextRC(nRowIndex + 3, nHolidayIndex)
                         ' Each holiday column has a pair of hour columns starting at 63. Dad is
                         ' the first and Mom the second. Example: holiday column 95 gives Dad in 67
-                        ' and Mom in 68. An empty or non-numeric hour cell makes CInt fail, which
-                        ' ends the scan for every remaining form.
-                        aAllChildHolidays(nMainIndex, Index).DadHours = CInt(frmTempChild.F1Book1.TextRC(nRowIndex + 3, 63 + (nHolidayIndex - 93) * 2))
-                        aAllChildHolidays(nMainIndex, Index).MomHours = CInt(frmTempChild.F1Book1.TextRC(nRowIndex + 3, 63 + (nHolidayIndex - 93) * 2 + 1))
+                        ' and Mom in 68. An empty or non-numeric hour cell is read as 0.
+                        aAllChildHolidays(nMainIndex, Index).DadHours = CInt(Val(frmTempChild.F1Book1.TextRC(nRowIndex + 3, 63 + (nHolidayIndex - 93) * 2)))
+                        aAllChildHolidays(nMainIndex, Index).MomHours = CInt(Val(frmTempChild.F1Book1.TextRC(nRowIndex + 3, 63 + (nHolidayIndex - 93) * 2 + 1)))
                         ' The holiday date sits 15 columns right of the name, in columns 108..121.
                         aAllChildHolidays(nMainIndex, Index).HolidayDate = frmTempChild.F1Book1.TextRC(nRowIndex + 3, nHolidayIndex + nStartCol)
                     End If
@@ -739,7 +739,7 @@ GetHolidayArray_Fix:
             ' Entries are read from index 1, so element 0 is never checked.
             For i = 1 To UBound(ahUDHArray)
 
-                If ahUDHArray(i).Section = "U" Then
+                If ahUDHArray(i).Section = "U" AndAlso IsDate(ahUDHArray(i).StartDate) AndAlso IsDate(ahUDHArray(i).EndDate) Then
                     ' Both ends of the range are inclusive. The first "U" entry containing the
                     ' date wins.
                     If (dUDAHHolidayDate >= CDate(ahUDHArray(i).StartDate)) And (dUDAHHolidayDate <= CDate(ahUDHArray(i).EndDate)) Then
