@@ -532,6 +532,7 @@ bye:
         Exit Function
 
 bye:
+        If iFile <> 0 Then FileClose(iFile)
         Select Case Err.Number
             Case 32755
                 'The user decided not to load 
