@@ -61,7 +61,7 @@ ShowCommonDialog:
             filenamestemp = FileName
         End If
         writeLogItem("filename being opened is: " & filenamestemp, False)
-        ' This is set before the load and is not cleared in this routine.
+        ' This is set before the load and is cleared in this routine only if the load raises an error.
         gRepaintOff = True
         System.Windows.Forms.Application.DoEvents()
         If ok_to_get_file(filenamestemp) Then
@@ -133,6 +133,9 @@ StartOpeningExit:
         Exit Sub
 OpenFileError:
         writeLogItem("OpenFileError - error - " & Err().Number & " - " & Err().Description, False)
+        Call MsgBox("The file could not be opened." & Chr(13) & Err().Description, MsgBoxStyle.Critical, My.Application.Info.Title & " - ERROR - Open Existing File")
+        gRepaintOff = False
+        gbTemp = True
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
 
@@ -444,6 +447,7 @@ OpenFileError:
 PrintPageError:
         errnumber = Err().Number
         writeLogItem("PrintPTCPages Error - code = " & errnumber & " - Description = " & Err().Description, False)
+        If Not IsNothing(lcur) Then lcur.F1Book1.TextRC(40, 12) = ""
         Select Case Err().Number
             Case 20023 'cancelvalue prop = true and user presses cancel
             Case 20024
@@ -591,11 +595,10 @@ PrintPageError:
             Case 20023 'cancelvalue prop = true and user presses cancel
             Case 20024
                 MsgBox("Unable to Initialize Printer", MsgBoxStyle.Critical, "Printer Error")
-            ' Any other error restores the saved sheet, and Resume then runs the failing statement
-            ' again.
+            ' Any other error restores the saved sheet and ends the print run.
             Case Else
                 lcur.F1Book1.Sheet = lcur_sheet
-                Resume
+                Exit Sub
         End Select
     End Sub
 
