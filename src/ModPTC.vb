@@ -81,6 +81,7 @@ Partial Module ModPTC
             ' is, and childNumber keeps its default of 0.
             If newChildName = "" Then
                 gbCANCEL = True
+                ChildForm.Dispose()
             Else
 
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -88,6 +89,7 @@ Partial Module ModPTC
                 ' copies and form loading start.
                 System.Windows.Forms.Application.DoEvents()
                 ChildForm.Close()
+                ChildForm.Dispose()
 
                 ' Template data files shipped next to the executable. They are only ever the
                 ' source of a copy and are never written here.
@@ -573,7 +575,7 @@ Partial Module ModPTC
 
                         ChildPtrForm6.F1Book1.Visible = False
                         System.Windows.Forms.Application.DoEvents()
-                        gbChild5Exist = True
+                        gbChild6Exist = True
                         System.Windows.Forms.Application.DoEvents()
 
                         ChildPtrForm6.F1Book1.FileName = SourcePath6
