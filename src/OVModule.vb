@@ -661,9 +661,8 @@ errhandler:
         Exit Sub
 errhandler:
         MsgBox(Err.Number & " - " & Err.Description)
-        ' Resume runs the failing statement again, so the message repeats until that statement
-        ' succeeds.
-        Resume
+        ' The sub ends once the error has been shown.
+        Exit Sub
     End Sub
     ''' <summary>
     ''' Copies one child's custody labels, and optionally exchange times and notes, into another
@@ -898,7 +897,11 @@ errhandler:
 errhandler:
         lerrNum = Err.Number
         writeLogItem("OVprintPTCpages Error - code = " & lerrNum & " - Description = " & Err.Description, False)
-        Select Case Err.Number
+        If CurForm IsNot Nothing AndAlso bFlagToContinue Then
+            WriteNameToOutput(CurForm, lPageOption, False)
+            CurForm.F1Book1.Repaint = True
+        End If
+        Select Case lerrNum
             ' Error 20023 ends printing without a message, 20024 shows the printer message, and
             ' any other error ends printing after the log entry. In every case, children after the
             ' failing one are not printed.
@@ -1078,6 +1081,7 @@ errhandler:
         End If
 
         GetTemplateArray(sPath, iChildArray, lDay1Month, IsLeapYear(lYear))
+        If iChildArray Is Nothing Then Exit Sub
 
         AnalyzeChildArray(iChildArray)
 
@@ -1403,11 +1407,11 @@ ReadOutofhere:
             For i = 1 To 31
                 ' File labels are replaced by the current global labels, and cells that match none
                 ' are kept as read.
-                If ArrayData(j, i) = sOldMomLabel Then ArrayData(j, i) = gsMOMLABEL.Value
+                If sOldMomLabel <> "" AndAlso ArrayData(j, i) = sOldMomLabel Then ArrayData(j, i) = gsMOMLABEL.Value
 
-                If ArrayData(j, i) = sOldDadLabel Then ArrayData(j, i) = gsDADLABEL.Value
+                If sOldDadLabel <> "" AndAlso ArrayData(j, i) = sOldDadLabel Then ArrayData(j, i) = gsDADLABEL.Value
 
-                If ArrayData(j, i) = sOldOtherLabel Then ArrayData(j, i) = gsOTHERLABEL.Value
+                If sOldOtherLabel <> "" AndAlso ArrayData(j, i) = sOldOtherLabel Then ArrayData(j, i) = gsOTHERLABEL.Value
 
             Next i
         Next j
@@ -1437,6 +1441,8 @@ errhandler:
 
         MsgBox(Err.Number & " - " & Err.Description)
         MsgBox(iMonthindex & sLine)
+        If nFile <> 0 Then FileClose(nFile)
+        ArrayData = Nothing
 
     End Sub
     ''' <summary>
@@ -1723,8 +1729,8 @@ Errhandler:
 
     ''' <summary>
     ''' Builds notes for all open children into (child, month, day). Children are numbered by their
-    ''' order in colDocuments, starting at 1, while OVGenExchangeReport looks them up by the form's
-    ''' Tag, so the two numberings have to agree. glNumChildren must be at least the number of open
+    ''' order in colDocuments, starting at 1, and OVGenExchangeReport finds each form's number the
+    ''' same way. glNumChildren must be at least the number of open
     ''' forms, or the index goes out of range and the error message is shown.
     ''' </summary>
     Public Sub CreateChildrenNoteArray(ByRef ChildAnnualNoteArray(,,) As ChildNoteArray, ByRef nNumNotes() As Integer)
@@ -1878,7 +1884,11 @@ errhandler:
         ' print child name on line 5
         ' enter data from row 8 onwards in column D through G
         '
-        Dim nChild As Integer = CInt(tempform.Tag)
+        Dim nChild As Integer = 0
+        For Each cDoc As frmPTANNUALForm In MDIForm1.colDocuments
+            nChild += 1
+            If cDoc Is tempform Then Exit For
+        Next
 
         ' The name comes from the January 1 slot, which CreateChildrenNoteArray always fills for
         ' an open child.
@@ -1952,6 +1962,7 @@ errhandler:
         Dim nNumEntryDayinChildArray() As Integer
         Dim iMaxPageInPortrait, iCurpage As Integer, iPagesTall As Integer, iLastcolWidthT As Integer
         Dim nSectionHgtTwips As Integer
+        Dim iCurSheet As Integer
         Dim nLastRowRequired As Double
         Dim bFitToPage, Tobj As Object
 
@@ -1999,6 +2010,7 @@ errhandler:
                     writeLogItem("OVprintEXCHNotesPages - printing child 6", False)
 
             End Select
+            iCurSheet = CurForm.F1Book1.Sheet
             CurForm.F1Book1.Sheet = 10
 
 
@@ -2074,6 +2086,7 @@ errhandler:
                 OVSetPTViewInF1Book1(CurForm.DisplayF1Book.MinCol, CurForm.DisplayF1Book.MaxCol, CurForm.DisplayF1Book.MinRow, CurForm.DisplayF1Book.MaxRow, CurForm)
 
             End If
+            CurForm.F1Book1.Sheet = iCurSheet
             bFlagToContinue = False
 
         Next CurForm
