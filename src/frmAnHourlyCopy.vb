@@ -51,8 +51,12 @@ Friend Class frmAnHourlyCopy
 
         End Select
 
-' Reached on success and on error alike. An error only restores the cursor.
+        Cursor.Current = System.Windows.Forms.Cursors.Default
+        Exit Sub
+
+' Reached only on error: restores the cursor and reports the error.
 LocalError:
         Cursor.Current = System.Windows.Forms.Cursors.Default
+        MsgBox("Copy failed: " & Err.Description, MsgBoxStyle.Critical, "Copy")
     End Sub
 End Class
