@@ -8,7 +8,6 @@ Friend Class frmCloneFrom
         ' Index 0 is the OK button, so a double-click runs the same clone path as OK.
         Call Command1_Click(Command1.Item(0), New EventArgs())
         Cursor.Current = System.Windows.Forms.Cursors.Default
-        Me.Close()
 
     End Sub
 
