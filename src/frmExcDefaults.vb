@@ -37,8 +37,8 @@ Friend Class frmExcDefaults
 			sWeekend = gtdWeekendTime.Text
 		End If
 		
-		SaveSetting(CStr(Get_sVersion()), "Preferences", "WeekdaySwitch", gtdWeekdayTime.Text)
-		SaveSetting(CStr(Get_sVersion()), "Preferences", "WeekendSwitch", gtdWeekendTime.Text)
+		SaveSetting(CStr(Get_sVersion()), "Preferences", "WeekdaySwitch", sWeekday)
+		SaveSetting(CStr(Get_sVersion()), "Preferences", "WeekendSwitch", sWeekend)
 		
 	End Sub
 	
