@@ -255,7 +255,7 @@ check_file:
       For ii = 0 To 7
          If IsDate(gtFamStartDate(ii).Text) Then
             sCurrentYear = getCurrentYear()
-            gtFamStartDate(ii).Text = DateAndTime.Month(gtFamStartDate(ii).Text) & "/" & DateAndTime.Day(gtFamStartDate(ii).Text) & "/" & sCurrentYear
+            gtFamStartDate(ii).Text = DateSerial(CInt(sCurrentYear), DateAndTime.Month(gtFamStartDate(ii).Text), DateAndTime.Day(gtFamStartDate(ii).Text))
          End If
       Next ii
 
