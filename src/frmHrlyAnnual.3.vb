@@ -195,7 +195,7 @@ Partial Friend Class frmHrlyAnnual
             ' Label9 values.
             sglDadAvgPercent = 100 - sglMomAvgPercent
             ' This value is only written to the log and never shown in the status bar.
-            sglDadAverage = sglDadParticipation / j - sglDadAvgPercent
+            sglDadAverage = sglDadParticipation / j * 100 - sglDadAvgPercent
             s = "DisplayF1Book1.EndRecalc - Dad Average Checksum = " & sglDadAverage
             writeLogItem(s, False)
             ' The status bar is updated only while its Tag is 0. Any other Tag leaves the existing
