@@ -271,7 +271,7 @@ Friend Class frmPTANNUALForm
                         gtdTransferTime.Text = ""
                     End If
                     F1Book1.Sheet = 9
-                    If F1Book1.TextRC(eventArgs.nRow - 1, eventArgs.nCol) <> "" Then
+                    If F1Book1.TextRC(eventArgs.nRow, eventArgs.nCol) <> "" Then
                         txtNote.Text = F1Book1.TextRC(eventArgs.nRow, eventArgs.nCol)
                     Else
                         txtNote.Text = ""
@@ -722,14 +722,13 @@ Friend Class frmPTANNUALForm
         DisplayF1Book.GetActiveCell(cellRow, cellCol)
         oldValue = DisplayF1Book.TextRC(cellRow, cellCol)
 
-        ' Lowercase letters arrive as the Keys value plus 32, e.g. Keys.F is 70 and "f" is 102.
-        If eventArgs.keyCode = Keys.F Or eventArgs.keyCode = Keys.M Or _
-         eventArgs.keyCode = Keys.F + 32 Or eventArgs.keyCode = Keys.M + 32 Then
+        ' Letter keys report the same code in either case, e.g. Keys.F is 70 for "F" and "f".
+        If eventArgs.keyCode = Keys.F Or eventArgs.keyCode = Keys.M Then
             Select Case eventArgs.keyCode
-                Case Keys.F, Keys.F + 32
+                Case Keys.F
                     SetOVToParent(Me, gsDADLABEL.Value)
                     eventArgs.keyCode = Keys.F
-                Case Keys.M, Keys.M + 32
+                Case Keys.M
                     SetOVToParent(Me, gsMOMLABEL.Value)
                     eventArgs.keyCode = Keys.M
                     eventArgs.shift = 1
@@ -816,15 +815,14 @@ Friend Class frmPTANNUALForm
                     .FontSize = 10
                 End With
                 F1Book2.SetCellFormat(cellFormat)
-                clHOLPatternStyleCS = 1
-                clHOLFontcolorCS = &HFFFFFF ' Color was WHITE
-                clHOLPatternBGCS = &H996666
-                clHOLPatternFGCS = &HFFFFFF ' Color was WHITE
-                SaveSetting(Get_sVersion(), "Preferences", "MOMFontColor", CStr(Convert.ToInt32(cellFormat.FontColor)))
-                SaveSetting(Get_sVersion(), "Preferences", "MOMFontName", cellFormat.FontName)
-                SaveSetting(Get_sVersion(), "Preferences", "MOMPatternStyle", CStr(cellFormat.PatternStyle))
-                SaveSetting(Get_sVersion(), "Preferences", "MOMPatternFG", CStr(Convert.ToInt32(cellFormat.PatternFG)))
-                SaveSetting(Get_sVersion(), "Preferences", "MOMPatternBG", CStr(Convert.ToInt32(cellFormat.PatternBG)))
+                clHOLPatternStyleCS = cellFormat.PatternStyle
+                clHOLFontcolorCS = Convert.ToInt32(cellFormat.FontColor)
+                clHOLPatternBGCS = Convert.ToInt32(cellFormat.PatternBG)
+                clHOLPatternFGCS = Convert.ToInt32(cellFormat.PatternFG)
+                SaveSetting(Get_sVersion(), "Preferences", "clHOLFontcolorCS", CStr(Convert.ToInt32(cellFormat.FontColor)))
+                SaveSetting(Get_sVersion(), "Preferences", "clHOLPatternStyleCS", CStr(cellFormat.PatternStyle))
+                SaveSetting(Get_sVersion(), "Preferences", "clHOLPatternFGCS", CStr(Convert.ToInt32(cellFormat.PatternFG)))
+                SaveSetting(Get_sVersion(), "Preferences", "clHOLPatternBGCS", CStr(Convert.ToInt32(cellFormat.PatternBG)))
         End Select
         ' After any row, including rows not listed above, every open child form is recoloured.
         Cursor.Current = Cursors.WaitCursor
