@@ -154,7 +154,7 @@ ErrorEncountered:
             ' if its a user defined holiday and marked included
             If HolidaySaveArray(i).Section = "U" And HolidaySaveArray(i).Include = ModPTC.eYesNo.Yes Then
                 ' if the holiday starts before the end of this
-                If CDate(HolidaySaveArray(i).StartDate) >= dStartDdate And CDate(HolidaySaveArray(i).StartDate) <= dEndDate Then
+                If CDate(HolidaySaveArray(i).EndDate) >= dStartDdate And CDate(HolidaySaveArray(i).StartDate) <= dEndDate Then
 
 
                     ' Expand the date range so that we get every
@@ -167,9 +167,9 @@ ErrorEncountered:
                     For D = 0 To Days
                         ' make a holiday Date
                         dDate = DateAdd(DateInterval.Day, D, CDate(HolidaySaveArray(i).StartDate))
-                        ' The start date was already checked against dStartDdate, so no day can
-                        ' fall before it and only the end needs testing.
-                        If dDate <= dEndDate Then ' and a Holiday
+                        ' The holiday may start before dStartDdate, so both ends of the report
+                        ' range are tested.
+                        If dDate <= dEndDate And dDate >= dStartDdate Then ' and a Holiday
                             ' Does it appear in the 'saved' list?
                             ' Then it's not included
                             iHolChk = False
@@ -422,7 +422,7 @@ ErrorEncountered:
             While n <= 6
                 ' Define the cell(s) to the right the of
                 ' horizontal alignment
-                tempform.F1Book1.SetSelection(i * 47 + 5, 6 + n, i * 47 + 5, 6 + n + 1)
+                tempform.F1Book1.SetSelection(i * 47 + 5, 5 + n * 2, i * 47 + 5, 6 + n * 2)
                 tempform.F1Book1.SetCellFormat(fmt)
                 n = n + 1
             End While
@@ -443,7 +443,7 @@ ErrorEncountered:
             ' iceHld is raised before each write, so the first holiday lands on row i * 47 + 7.
             ' Columns without a valid date take no row, so they leave no gaps.
             iceHld = 6 + i * 47 'starting row to put UD holidays
-            For h = (i - 1) * 34 + 0 To (i - 1) * 33 + 33
+            For h = (i - 1) * 34 + 0 To (i - 1) * 34 + 33
                 If h > UBound(aUDAHChildHolidays, 2) Then Exit For
                 If IsDate(aUDAHChildHolidays(1, h).HolidayDate) Then
                     iceHld = iceHld + 1
@@ -534,7 +534,7 @@ ErrorEncountered:
             While n <= 6
                 ' Define the cell(s) to the right the of
                 ' horizontal alignment
-                tempform.F1Book1.SetSelection(i * 47 + 5, 6 + n, i * 47 + 5, 6 + n + 1)
+                tempform.F1Book1.SetSelection(i * 47 + 5, 4 + n * 3, i * 47 + 5, 6 + n * 3)
                 tempform.F1Book1.SetCellFormat(fmt)
                 n = n + 1
             End While
@@ -545,13 +545,13 @@ ErrorEncountered:
             ' children fill columns 7 to 24, the width cleared above.
             For j = 1 To 6
                 If j <= UBound(aUDOVChildHolidays, 1) Then
-                    tempform.F1Book1.TextRC(i * 47 + 5, 7 + (j - 1) * 3) = aUDOVChildHolidays(j, 1).ChildName
+                    tempform.F1Book1.TextRC(i * 47 + 5, 7 + (j - 1) * 3) = aUDOVChildHolidays(j, 0).ChildName
                 Else
                     tempform.F1Book1.TextRC(i * 47 + 5, 7 + (j - 1) * 3) = " "
                 End If
             Next j
             iceHld = 6 + (i * 47) 'starting row to put UD holidays
-            For h = (i - 1) * 34 + 0 To (i - 1) * 33 + 33
+            For h = (i - 1) * 34 + 0 To (i - 1) * 34 + 33
                 If h > UBound(aUDOVChildHolidays, 2) Then Exit For
                 If IsDate(aUDOVChildHolidays(1, h).HolidayDate) Then
                     iceHld = iceHld + 1
