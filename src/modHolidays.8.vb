@@ -200,7 +200,9 @@ Partial Module modHolidays
 				'Get the Inculsion Option Value
 				If IsDate(sAnxDate) = True Then
 					' The inclusion option is read only when the date is valid. Non-numeric text
-					' here raises an error that the handler reports and steps past.
+					' here raises an error that the handler reports and steps past; iInclude then
+					' stays 0.
+					iInclude = 0
 					iInclude = CInt(frmT.F1Book1.CtlText)
 				Else
 					iInclude = 0
