@@ -34,14 +34,15 @@ Partial Module modHolidays
 		MDIForm1.StatusBar1.Text = "Setting Holidays"
 		For	Each curform In MDIForm1.colDocuments
 			' The sheet is saved and restored because selecting defined names in the child call
-			' can switch the active sheet. An error skips the remaining forms.
+			' can switch the active sheet. An error is logged and the remaining forms are still set.
 			curformsheetnum = curform.F1Book1.Sheet
 			SetHolidayDefNamesonOne_AH_Child(HolidaySaveArray, curform)
 			curform.F1Book1.Sheet = curformsheetnum
 		Next 
 		Exit Sub
 MyErrorHandler: 
-
+		Call writeLogItem(Err.Number & " - " & Err.Description, False)
+		Resume Next
 	End Sub
 	Public Sub SetHolidayDefNamesonAllChildforms(ByRef HolidaySaveArray() As HolidaySave)
 		Dim curform As frmPTANNUALForm
@@ -55,7 +56,8 @@ MyErrorHandler:
 		Next 
 		Exit Sub
 MyErrorHandler: 
-		
+		Call writeLogItem(Err.Number & " - " & Err.Description, False)
+		Resume Next
 	End Sub
 	'*************  Manual - Checked     ***********
 	'            November 11, 2009 (Revision b)
@@ -122,7 +124,8 @@ ErrorHandler:
 		Dim HoliArraySize As Integer
 		On Error GoTo ErrorHandler
 		HoliArraySize = UBound(HolidaySaveArray)
-		For k = 1 To HoliArraySize
+NextHoliday: 
+		For k = k + 1 To HoliArraySize
 			Select Case HolidaySaveArray(k).Section
 				Case "F"
 					If gbScheduleType <> 3 Then
@@ -155,7 +158,9 @@ ErrorHandler:
 		Exit Sub
 ErrorHandler: 
 		Call writeLogItem(Err.Number & " - " & Err.Description, False)
-		' Resume Next logs a bad entry and continues with the next entry or name.
+		' A bad entry is logged and the rest of it is skipped; the loop continues with the next
+		' entry. Other errors are logged and the next statement runs.
+		If k >= 1 And k <= HoliArraySize Then Resume NextHoliday
 		Resume Next
 	End Sub
 	Public Sub SetHolidaysOnAllChildForms(ByRef bcheckToUseDefault As Boolean)
@@ -350,7 +355,7 @@ MyErrorHandler:
 		Exit Sub
 MyErrorHandler: 
 		MsgBox(Err.Description)
-		Resume
+		Resume Next
 	End Sub
 	'Manual - 3/14/2008
 	Public Sub genHAHolidayArray(ByRef holarray() As aHolidayArray, ByRef subcurform As frmHrlyAnnual)
@@ -395,6 +400,6 @@ MyErrorHandler:
 		Exit Sub
 MyErrorHandler: 
 		MsgBox(Err.Description)
-		Resume
+		Resume Next
 	End Sub
 End Module
