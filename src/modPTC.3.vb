@@ -458,10 +458,10 @@ Err_ColortoRGB:
 
         If iChildNumber > 6 Then Exit Sub
 
-        ' DateDiff counts calendar-year boundaries, not birthdays. A child born in December reads
-        ' as 19 in the January after turning 18, and is refused.
+        ' A child counts as over 18 from the 19th birthday onward, so one aged exactly 18 is
+        ' still accepted.
         If IsDate(sCHILDAGE) Then
-            If DateDiff(DateInterval.Year, CDate(sCHILDAGE), Today()) > 18 Then
+            If DateAdd(DateInterval.Year, 19, CDate(sCHILDAGE)) <= Today() Then
                 NoChildMessage = MsgBox("The child named " & sChildName & " is over the age of 18." & vbCrLf & "No child will be created in ParentingTime.", MsgBoxStyle.Information, "Child Age Over 18")
                 Exit Sub
             End If
@@ -525,7 +525,7 @@ Err_ColortoRGB:
         newChildView1.DisplayF1Book.Repaint = False
 
         If IsDate(sCHILDAGE) Then
-            If DateDiff(DateInterval.Year, CDate(sCHILDAGE), Today()) > 18 Then
+            If DateAdd(DateInterval.Year, 19, CDate(sCHILDAGE)) <= Today() Then
                 NoChildMessage = MsgBox("The child named " & sChildName & " is over the age of 18." & vbCrLf & "No child will be created in ParentingTime.", MsgBoxStyle.Information, "Child Age Over 18")
                 Exit Sub
             End If
