@@ -80,6 +80,7 @@ Partial Module ModPTC
         bChildDataFound = False
         iFile = FreeFile
         FileOpen(iFile, fName, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+        On Error GoTo GetChildCSCDataError
 
         Err.Clear()
 
@@ -304,7 +305,11 @@ End Function
         ' Same Def_file_locs setting that GetPTCPrefs returns as Def_Dir.
         MDIForm1.CommonDialog1Open.InitialDirectory = GetSetting(Get_sVersion(), "Preferences", "Def_file_locs", "C:\Program files\Alvotra\support\") 'ksmo 09052012
 
-        MDIForm1.CommonDialog1Open.ShowDialog()
+        If MDIForm1.CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+            gbTemp = True
+            GetImportFileName = sFileName
+            Exit Function
+        End If
 
         strErrMsg = VB.Err.Description
         ' Error 2 sets gbTemp True and returns an empty name; any other outcome clears gbTemp and
@@ -408,17 +413,17 @@ GetBackupFileNameError:
             lpcbData_valname = VB.Len(ksValue)
             error_code = RegQueryValueEx(hKey, "Company", lpReserved_valname, lpType_valname, ksValue, lpcbData_valname)
             ' The returned byte count includes the terminating null, which Left drops.
-            sCompany = Left(ksValue, lpcbData_valname - 1)
+            If error_code = 0 Then sCompany = Left(ksValue, lpcbData_valname - 1)
 
             ksValue = Space(lpcbMaxValueLen + 1)
             lpcbData_valname = VB.Len(ksValue)
             error_code = RegQueryValueEx(hKey, "InstallDate", lpReserved_valname, lpType_valname, ksValue, lpcbData_valname)
-            sInstallDate = Left(ksValue, lpcbData_valname - 1)
+            If error_code = 0 Then sInstallDate = Left(ksValue, lpcbData_valname - 1)
 
             ksValue = Space(lpcbMaxValueLen + 1)
             lpcbData_valname = VB.Len(ksValue)
             error_code = RegQueryValueEx(hKey, "Name", lpReserved_valname, lpType_valname, ksValue, lpcbData_valname)
-            sName = Left(ksValue, lpcbData_valname - 1)
+            If error_code = 0 Then sName = Left(ksValue, lpcbData_valname - 1)
 
             RegCloseKey(hKey)
 
