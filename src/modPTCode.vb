@@ -540,6 +540,7 @@ Partial Module ModPTC
                         End If
 
                         If gbScheduleType = 1 Then
+                            value = currentForm.F1Book1.get_TextSRC(1, 22, 3)
                         Else
                         End If
                         If IsNumeric(value) Then
