@@ -53,9 +53,8 @@ Partial Module ModPTC
 
         ' Check if childarray is active
         If IsDate(sCHILDAGE) And bUseChildArray = False Then
-            ' DateDiff by year counts calendar-year boundaries, not completed years. The check
-            ' fires only when more than 18 year boundaries have passed since the birth date.
-            If DateDiff(Microsoft.VisualBasic.DateInterval.Year, CDate(sCHILDAGE), System.DateTime.Today) > 18 Then ' show warning child is over 18
+            ' A child counts as over 18 from the 19th birthday onward.
+            If DateAdd(Microsoft.VisualBasic.DateInterval.Year, 19, CDate(sCHILDAGE)) <= System.DateTime.Today Then ' show warning child is over 18
                 iRes = MsgBox("The child named " & sChildName & " is over the age of 18." & vbNewLine & "No child will be " & "created in ParentingTime.", MsgBoxStyle.Information, "Child Age Over 18")
                 Exit Sub
             End If
@@ -120,7 +119,7 @@ Partial Module ModPTC
         childform.F1Book2.FileName = sChildFileName 'F1book2 set to the filename sChildfilename
 
         If IsDate(sCHILDAGE) And bUseChildArray = False Then
-            If DateDiff(Microsoft.VisualBasic.DateInterval.Year, CDate(sCHILDAGE), System.DateTime.Today) > 18 Then ' show warning child is over 18
+            If DateAdd(Microsoft.VisualBasic.DateInterval.Year, 19, CDate(sCHILDAGE)) <= System.DateTime.Today Then ' show warning child is over 18
                 iRes = MsgBox("The child named " & sChildName & " is over the age of 18." & vbNewLine & "No child will be " & "created in ParentingTime.", MsgBoxStyle.Information, "Chjild Age Over 18")
                 Exit Sub
             End If
