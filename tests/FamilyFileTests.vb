@@ -157,6 +157,12 @@ Public Class FamilyFileTests
                          Assert.Equal(before, kids2.Select(Function(k) k.Text & "/" & k.Combo1.SelectedIndex & "/" & HourlyCells(k)).ToArray())
                          Assert.Equal(SHARES, m.StatusBar1.Text)
                          Assert.Contains(sFile, m.Text)
+                         ' Saved once its folder is gone: the save says so and the family stays unsaved.
+                         IO.Directory.Delete(sDir, True)
+                         m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
+                         Assert.Contains(a.Seen, Function(s) s.StartsWith("Unable to save " & sFile))
+                         Assert.True(ModPTC.gbDataChanged)
+                         IO.Directory.CreateDirectory(sDir)
                      End Using
                  Finally
                      CloseAll()
@@ -473,6 +479,9 @@ Public Class FamilyFileTests
                          m.mnuSave_Click(m.mnuSave, EventArgs.Empty)
                          Assert.True(IO.File.Exists(sNew))
                          Assert.Equal(saved, IO.File.ReadAllBytes(sOld))
+                         ' Import again, cancelled in the file dialog: the family closes, nothing is imported.
+                         m.mnuImport_Click(m.mnuImport, EventArgs.Empty)
+                         Assert.Empty(m.MdiChildren)
                      End Using
                  Finally
                      CloseAll()

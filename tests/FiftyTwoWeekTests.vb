@@ -50,7 +50,7 @@ Public Class FiftyTwoWeekTests
     End Sub
 
     ' A left click in the middle of a grid cell: mouse down, click, up.
-    Private Shared Sub ClickCell(ByVal grid As AxVCF150.AxF1Book, ByVal nRow As Integer, ByVal nCol As Integer)
+    Friend Shared Sub ClickCell(ByVal grid As AxVCF150.AxF1Book, ByVal nRow As Integer, ByVal nCol As Integer)
         Dim rc As Rectangle = GetType(AxVCF150.AxF1BookBase).GetMethod("CellRect", NONPUBLIC).Invoke(grid, New Object() {nRow, nCol})
         Assert.False(rc.IsEmpty)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2, 0)

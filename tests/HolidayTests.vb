@@ -114,6 +114,11 @@ Public Class HolidayTests
                                      End Sub)
                      ' Fourth Thursday of November; Easter; 15 Nisan 5785; 1 Shawwal 1446.
                      Assert.Equal({"Thanksgiving 11/27/2025", "Easter Sunday 4/20/2025", "Passover 4/13/2025", "Eid al-Fitr 3/30/2025"}, shown)
+                     ' 5784 is a leap year: Purim is 14 Adar II, a month after 14 Adar I.
+                     ChangeYear(m, "2024")
+                     shown.Clear()
+                     OpenHolidays(m, Sub(h) shown.Add(h.lblRelJewHolName(0).Text & " " & h.lblRelJewHolDate(0).Text))
+                     Assert.Equal({"Purim 3/24/2024"}, shown)
                  Finally
                      CloseAll()
                  End Try
@@ -257,6 +262,8 @@ Public Class HolidayTests
                      Dim dStart As Date = anna.sftmStDate.Contents.DateTime
                      OpenHolidays(m, Sub(h)
                                          EnterUserHoliday(h, CStr(dStart.AddDays(2)), CStr(dStart.AddDays(3)))
+                                         ' A second one in U3, after the empty U2.
+                                         EnterUserHoliday(h, CStr(dStart.AddDays(9)), CStr(dStart.AddDays(9)), 2)
                                          h.Command1(1).PerformClick()    ' Apply
                                      End Sub)
                      Dim sColours As String = ""
@@ -267,6 +274,8 @@ Public Class HolidayTests
                          sColours &= " " & Hex(fg)
                      Next
                      Assert.Equal(" FFFFFF FFFFFF D64EAD D64EAD FFFFFF FFFFFF", sColours)
+                     FiftyTwoWeekTests.ClickCell(anna.DisplayF1Book, 3, 12)
+                     Assert.Equal("Camp week", anna.Label18.Text)
                  Finally
                      CloseAll()
                  End Try

@@ -89,6 +89,27 @@ Public Class OvernightTests
              End Sub)
     End Sub
 
+    ' The sixth child's nights count in the shares as the others' do: its first quarter to the
+    ' mother is q of the 6 x n nights (2026: 90 / 2190 = 4%).
+    <Fact>
+    Public Sub SixthChildCountsInTheShares()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 Try
+                     Dim sixth As frmPTANNUALForm = NewFamily(m, "Anna", "Ben", "Cara", "Dan", "Eve", "Finn")(5)
+                     sixth.Activate()
+                     sixth.DisplayF1Book.SetSelection(7, 2, 20, 24)
+                     sixth.ContextMenuStrip1.Items(1).PerformClick()    ' All to Mom
+                     Dim iYear As Integer = Year(Now)
+                     Dim q As Integer = DateDiff(DateInterval.Day, DateSerial(iYear, 1, 1), DateSerial(iYear, 4, 1))
+                     Dim iMom As Integer = Math.Round(q / (6 * If(Date.IsLeapYear(iYear), 366, 365)) * 100)
+                     Assert.Equal(Shares(iMom, 100 - iMom, 0), m.StatusBar1.Text)
+                 Finally
+                     CloseAll()
+                 End Try
+             End Sub)
+    End Sub
+
     ' M pressed on five days of the first child of two writes its calendar only: its holiday table
     ' (sheet 5, at the same cell addresses as the calendar's) is as it was.
     <Fact>
@@ -100,7 +121,11 @@ Public Class OvernightTests
                      Dim iDays As Integer = If(Date.IsLeapYear(Year(Now)), 366, 365)
                      Dim sHolidays As String = HolidayTable(anna)
                      anna.DisplayF1Book.SetSelection(10, 3, 10, 7)
-                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(anna.DisplayF1Book, New Object() {New KeyEventArgs(Keys.M)})
+                     ' The keypad's 6 and minus are no letters: they leave the days as they are.
+                     For Each k As Keys In {Keys.NumPad6, Keys.Subtract, Keys.M}
+                         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(anna.DisplayF1Book, New Object() {New KeyEventArgs(k)})
+                         If k <> Keys.M Then Assert.Equal(iDays & "/0/0", Nights(anna))
+                     Next
                      Assert.Equal((iDays - 5) & "/5/0", Nights(anna))
                      Assert.Equal(sHolidays, HolidayTable(anna))
                  Finally
