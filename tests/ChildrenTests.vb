@@ -1,7 +1,7 @@
 Imports PT.My
 
 ''' <summary>
-''' Issue 11: adding and removing children, cloning, and the bulk custody changes of the child
+''' Adding and removing children, cloning, and the bulk custody changes of the child
 ''' windows' right-click menu, on the 2-week hourly kind.
 ''' </summary>
 Public Class ChildrenTests

@@ -1,7 +1,7 @@
 Imports PT.My
 
 ''' <summary>
-''' Issue 12: family files. Saving and opening each schedule kind through File > Save and File > Open,
+''' Family files. Saving and opening each schedule kind through File > Save and File > Open,
 ''' the recent-file list, auto-save, the import of a child-support file, a file the reader can't take,
 ''' and the case notes written beside the family file.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports PT.My
 
 ''' <summary>
-''' Issue 6: the 52-week hourly kind (frmHrlyAnnual): a new family and its children's start dates,
+''' The 52-week hourly kind (frmHrlyAnnual): a new family and its children's start dates,
 ''' the grid's clicks and keys with the hour and share labels, the fortnight buttons, "Copy to / from"
 ''' and the holiday names of row 3.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports PT.My
 
 ''' <summary>
-''' Issue 17: the jobs that hand over to another program: File > Export to CSC (the child-support
+''' The jobs that hand over to another program: File > Export to CSC (the child-support
 ''' calculator), File > Open Default File Location (Explorer) and Help > Purchase a License > via
 ''' the Internet (the browser, through xdg-open).
 ''' </summary>

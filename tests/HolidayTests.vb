@@ -2,7 +2,7 @@ Imports System.IO
 Imports PT.My
 
 ''' <summary>
-''' Issue 7: the holiday window of an overnight family (toolbar Holidays, frmHolidays): the year's
+''' The holiday window of an overnight family (toolbar Holidays, frmHolidays): the year's
 ''' dates, holiday files (.BHF), Apply onto every child, and the checks on user-defined dates.
 ''' </summary>
 Public Class HolidayTests

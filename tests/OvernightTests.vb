@@ -1,7 +1,7 @@
 Imports PT.My
 
 ''' <summary>
-''' Issue 5: the overnight (annual) schedule: a new family and its calendar, a click on a day and the
+''' The overnight (annual) schedule: a new family and its calendar, a click on a day and the
 ''' shares, Children > Change Year, templates created and applied, and the rules they rest on (leap
 ''' years, the year's day list, the range of years Change Year takes).
 ''' </summary>

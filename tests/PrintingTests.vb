@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Imports PT.My
 
 ''' <summary>
-''' Issue 8: File > Print (frmPrinting) and its reports, and File > Page Setup. Nothing goes to the
+''' File > Print (frmPrinting) and its reports, and File > Page Setup. Nothing goes to the
 ''' printer: with Preferences/ShowPrintDialog "1" every report opens the print preview, whose
 ''' document is rendered here through a PreviewPrintController and read. Mono still needs an
 ''' installed printer (the PDF printer) to lay out any page.

@@ -2,7 +2,7 @@ Imports System.IO
 Imports PT.My
 
 ''' <summary>
-''' Issue 10: the start-up dialogs (splash, first run, open option), View > Options, View > Labels,
+''' The start-up dialogs (splash, first run, open option), View > Options, View > Labels,
 ''' Resize All to Fit and Help Topics.
 ''' </summary>
 Public Class StartupOptionsTests

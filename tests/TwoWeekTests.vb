@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports PT.My
 
 ''' <summary>
-''' Issue 4: the 2-week hourly schedule (frmPTMainForm, templates PTH14DATA1..6.PTD), driven through
+''' The 2-week hourly schedule (frmPTMainForm, templates PTH14DATA1..6.PTD), driven through
 ''' the main window's menus, the child window's grid, combo box and buttons, behind the licence gate.
 ''' Each child's grid is 24 hours x 14 days = 336 cells, all M in a fresh bracket; Summary C21 is the
 ''' mother's fraction and C22 the father's percent of the active bracket; the status bar's panel shows the
