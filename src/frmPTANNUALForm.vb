@@ -497,7 +497,7 @@ Friend Class frmPTANNUALForm
         'Determine the labels that are actually being used
         cntr = 0
         ' Only forms tagged 1 to 6 whose exist flag is set are counted; all others add 0. On each
-        ' form, sheet 3 column 4 holds mother's total in row 7, father's in row 8 and third
+        ' form, sheet 3 column 4 holds father's total in row 7, mother's in row 8 and third
         ' party's in row 9. A non-numeric value counts as 0.
         For Each childform In MDIForm1.colDocuments
             Select Case childform.Tag
@@ -505,15 +505,15 @@ Friend Class frmPTANNUALForm
                     If gbChild1Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child1Dad = tempVal
-                        Else
-                            Child1Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child1Mom = tempVal
                         Else
                             Child1Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child1Dad = tempVal
+                        Else
+                            Child1Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -531,15 +531,15 @@ Friend Class frmPTANNUALForm
                     If gbChild2Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child2Dad = tempVal
-                        Else
-                            Child2Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child2Mom = tempVal
                         Else
                             Child2Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child2Dad = tempVal
+                        Else
+                            Child2Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -557,15 +557,15 @@ Friend Class frmPTANNUALForm
                     If gbChild3Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child3Dad = tempVal
-                        Else
-                            Child3Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child3Mom = tempVal
                         Else
                             Child3Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child3Dad = tempVal
+                        Else
+                            Child3Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -583,15 +583,15 @@ Friend Class frmPTANNUALForm
                     If gbChild4Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child4Dad = tempVal
-                        Else
-                            Child4Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child4Mom = tempVal
                         Else
                             Child4Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child4Dad = tempVal
+                        Else
+                            Child4Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -609,15 +609,15 @@ Friend Class frmPTANNUALForm
                     If gbChild5Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child5Dad = tempVal
-                        Else
-                            Child5Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child5Mom = tempVal
                         Else
                             Child5Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child5Dad = tempVal
+                        Else
+                            Child5Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -635,15 +635,15 @@ Friend Class frmPTANNUALForm
                     If gbChild6Exist = True Then
                         tempVal = childform.F1Book1.TextSRC(3, 8, 4)
                         If IsNumeric(tempVal) Then
-                            Child6Dad = tempVal
-                        Else
-                            Child6Dad = 0
-                        End If
-                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
-                        If IsNumeric(tempVal) Then
                             Child6Mom = tempVal
                         Else
                             Child6Mom = 0
+                        End If
+                        tempVal = childform.F1Book1.TextSRC(3, 7, 4)
+                        If IsNumeric(tempVal) Then
+                            Child6Dad = tempVal
+                        Else
+                            Child6Dad = 0
                         End If
                         tempVal = childform.F1Book1.TextSRC(3, 9, 4)
                         If IsNumeric(tempVal) Then
@@ -660,21 +660,21 @@ Friend Class frmPTANNUALForm
             End Select
         Next childform
         If cntr > 0 Then
-            dadTotVal = Child1Dad + Child2Dad + Child3Dad + Child4Dad + Child5Dad + Child6Dad
             momTotVal = Child1Mom + Child2Mom + Child3Mom + Child4Mom + Child5Mom + Child6Mom
+            dadTotVal = Child1Dad + Child2Dad + Child3Dad + Child4Dad + Child5Dad + Child6Dad
             otherVal = Child1Other + Child2Other + Child3Other + Child4Other + Child5Other + Child6Other
             ' When all three totals are 0 the Single divisions give NaN rather than an error.
             On Error Resume Next
             ' Worked example: totals of 40, 50 and 10 give 40 and 50, and the third share is 100 -
             ' 40 - 50 = 10. With 1, 1 and 1, both round to 33 and the third share takes the
             ' remainder, 34.
-            dadAvgVal = CSng(System.Math.Round(dadTotVal / (dadTotVal + momTotVal + otherVal) * 100))
-            momAvgVal = CSng(System.Math.Round(momTotVal / (dadTotVal + momTotVal + otherVal) * 100))
-            thirdvalue = 100 - dadAvgVal - momAvgVal
-            holvalue = momTotVal / cntr - momAvgVal
+            momAvgVal = CSng(System.Math.Round(momTotVal / (momTotVal + dadTotVal + otherVal) * 100))
+            dadAvgVal = CSng(System.Math.Round(dadTotVal / (momTotVal + dadTotVal + otherVal) * 100))
+            thirdvalue = 100 - momAvgVal - dadAvgVal
+            holvalue = dadTotVal / cntr - dadAvgVal
             'display the status message
             If MDIForm1.StatusBar1.Tag = 0 Then
-                MDIForm1.StatusBar1.Text = Trim(gsMOMNAME.Value) & " Avg ParentingTime = " & VB6.Format(dadAvgVal, "0") & "%" & "   -   " & Trim(gsDADNAME.Value) & " Avg ParentingTime = " & VB6.Format(momAvgVal, "0") & "%" & "   -   " & Trim(gsOTHERNAME.Value) & " Avg ParentingTime = " & VB6.Format(thirdvalue, "0") & "%"
+                MDIForm1.StatusBar1.Text = Trim(gsMOMNAME.Value) & " Avg ParentingTime = " & VB6.Format(momAvgVal, "0") & "%" & "   -   " & Trim(gsDADNAME.Value) & " Avg ParentingTime = " & VB6.Format(dadAvgVal, "0") & "%" & "   -   " & Trim(gsOTHERNAME.Value) & " Avg ParentingTime = " & VB6.Format(thirdvalue, "0") & "%"
             End If
         Else
             If MDIForm1.StatusBar1.Tag = 0 Then
