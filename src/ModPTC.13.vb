@@ -54,13 +54,13 @@ Partial Module ModPTC
         Dim child6d As Single
         Dim okaytext As Object
         
-        Dim FetherForm As frmHrlyAnnual
+        Dim ChildForm As frmHrlyAnnual
 		
 		Dim I As Short
 		I = 0
 		
-		For	Each FetherForm In MDIForm1.colDocuments
-			Select Case FetherForm.Tag
+		For	Each ChildForm In MDIForm1.colDocuments
+			Select Case ChildForm.Tag
 				Case 1
 					If gbChild1Exist Then 
                         If gbScheduleType = 1 Then
@@ -69,7 +69,7 @@ Partial Module ModPTC
 							' becomes "62". The label must hold at least one character after
 							' trimming, otherwise Left is given a length of -1 and raises an
 							' error.
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						' Text that is not numeric counts as 0 but still adds to I, so it lowers
 						' the average rather than being left out.
@@ -82,7 +82,7 @@ Partial Module ModPTC
 						
 						If gbScheduleType = 1 Then
 						ElseIf gbScheduleType = 3 Then
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -112,7 +112,7 @@ Partial Module ModPTC
 					If gbChild2Exist Then 
                         If gbScheduleType = 1 Then
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -124,7 +124,7 @@ Partial Module ModPTC
 						
 						If gbScheduleType = 1 Then 
 						ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -152,7 +152,7 @@ Partial Module ModPTC
 					If gbChild3Exist Then 
                         If gbScheduleType = 1 Then
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -164,7 +164,7 @@ Partial Module ModPTC
 						
 						If gbScheduleType = 1 Then 
 						ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -192,7 +192,7 @@ Partial Module ModPTC
 					If gbChild4Exist Then 
                         If gbScheduleType = 1 Then
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -204,7 +204,7 @@ Partial Module ModPTC
 						
 						If gbScheduleType = 1 Then 
 						ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -233,7 +233,7 @@ Partial Module ModPTC
 					If gbChild5Exist Then 
                         If gbScheduleType = 1 Then
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -245,7 +245,7 @@ Partial Module ModPTC
 						
 						If gbScheduleType = 1 Then 
 						ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -274,9 +274,9 @@ Partial Module ModPTC
 				Case 6
 					If gbChild6Exist Then 
                         If gbScheduleType = 1 Then
-							okaytext = FetherForm.F1Book1.get_TextSRC(1, 21, 3)
+							okaytext = ChildForm.F1Book1.get_TextSRC(1, 21, 3)
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label10.Text), Len(Trim(FetherForm.Label10.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label10.Text), Len(Trim(ChildForm.Label10.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -287,7 +287,7 @@ Partial Module ModPTC
 						
                         If gbScheduleType = 1 Then
                         ElseIf gbScheduleType = 3 Then 
-							okaytext = VB.Left(Trim(FetherForm.Label9.Text), Len(Trim(FetherForm.Label9.Text)) - 1)
+							okaytext = VB.Left(Trim(ChildForm.Label9.Text), Len(Trim(ChildForm.Label9.Text)) - 1)
 						End If
 						
 						If IsNumeric(okaytext) Then
@@ -312,7 +312,7 @@ Partial Module ModPTC
 						child6d = 0
 					End If
 			End Select
-		Next FetherForm
+		Next ChildForm
 		
 		' Guards the divisions by I. When no flagged child form is open, the status bar keeps its
 		' previous text.
