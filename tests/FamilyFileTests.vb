@@ -491,27 +491,47 @@ Public Class FamilyFileTests
              End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ImportWithNoValidChildSaysImportFailed()
+    ' File > Import of a file whose one child, Alex, was born sBirth; check gets the main window, the
+    ' messages seen and the file's path.
+    Private Shared Sub ImportAlex(ByVal sBirth As String, ByVal check As Action(Of MDIForm1, List(Of String), String))
         OnUi(Sub()
                  Dim sDir As String = NewFolder()
-                 Dim sFile As String = IO.Path.Combine(sDir, "empty.KS8")
-                 ' A child with a name but an empty birth date is no child.
+                 Dim sFile As String = IO.Path.Combine(sDir, "alex.KS8")
                  IO.File.WriteAllLines(sFile, {"""STATEDATE"",""KS09052012""", """STATEDATE"",""KS09052012""",
-                                               """CHILD1NAME"",""Alex""", """CHILD1BIRTHDATE"",""""" })
+                                               """CHILD1NAME"",""Alex""", """CHILD1BIRTHDATE"",""" & sBirth & """"})
                  Dim m As MDIForm1 = OpenMain()
                  Try
                      Using a = Answers(m, 0, New Queue(Of String()), New Queue(Of String)({sFile}))
                          m.mnuImport_Click(m.mnuImport, EventArgs.Empty)
-                         Assert.Contains(a.Seen, Function(s) s.StartsWith("The file " & sFile) AndAlso s.EndsWith("Import Failed"))
+                         check(m, a.Seen, sFile)
                      End Using
-                     Assert.Empty(m.MdiChildren)
-                     Assert.Equal(0S, ModPTC.glNumChildren)
                  Finally
                      CloseAll()
                      IO.Directory.Delete(sDir, True)
                  End Try
              End Sub)
+    End Sub
+
+    ' A child with a name but an empty birth date is no child.
+    <Fact>
+    Public Sub ImportWithNoValidChildSaysImportFailed()
+        ImportAlex("", Sub(m, seen, sFile)
+                           Assert.Contains(seen, Function(s) s.StartsWith("The file " & sFile) AndAlso s.EndsWith("Import Failed"))
+                           Assert.Empty(m.MdiChildren)
+                           Assert.Equal(0S, ModPTC.glNumChildren)
+                       End Sub)
+    End Sub
+
+    ' A child imported before its 19th birthday (a day before) is taken; on the birthday it is over 18.
+    <Theory>
+    <InlineData(1, True)>
+    <InlineData(0, False)>
+    Public Sub ImportTakesAChildUntilItsNineteenthBirthday(ByVal iDaysBefore As Integer, ByVal bTaken As Boolean)
+        Dim dBorn As Date = Today.AddYears(-19).AddDays(iDaysBefore)
+        ImportAlex(dBorn.Month & "/" & dBorn.Day & "/" & dBorn.Year, Sub(m, seen, sFile)
+                                                                         Assert.Equal(Not bTaken, seen.Any(Function(s) s.StartsWith("The child named Alex is over the age of 18.")))
+                                                                         Assert.Equal(If(bTaken, 1, 0), m.MdiChildren.Length)
+                                                                     End Sub)
     End Sub
 
     ' A file File > Open can't take (an older layout without a schedule type, or a record whose
