@@ -59,7 +59,7 @@ Partial Module modHolidays
         Next tempform
         Exit Sub
 PROC_ERR:
-        Resume
+        Resume Next
     End Sub
     ''' <summary>
     ''' Returns the date part in dd/MM/yyyy form in the named calendar. The names "Hijri" and
