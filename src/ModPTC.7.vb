@@ -61,7 +61,7 @@ ShowCommonDialog:
             filenamestemp = FileName
         End If
         writeLogItem("filename being opened is: " & filenamestemp, False)
-        ' This is set before the load and is cleared in this routine only if the load raises an error.
+        ' This is set before the load and is not cleared in this routine.
         gRepaintOff = True
         System.Windows.Forms.Application.DoEvents()
         If ok_to_get_file(filenamestemp) Then
@@ -134,7 +134,6 @@ StartOpeningExit:
 OpenFileError:
         writeLogItem("OpenFileError - error - " & Err().Number & " - " & Err().Description, False)
         Call MsgBox("The file could not be opened." & Chr(13) & Err().Description, MsgBoxStyle.Critical, My.Application.Info.Title & " - ERROR - Open Existing File")
-        gRepaintOff = False
         gbTemp = True
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
