@@ -1234,10 +1234,10 @@ Cancelling:
                         oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         oPTform.Top = VB6.TwipsToPixelsY(PTt)
                         oPTform.Left = VB6.TwipsToPixelsX(PTL)
-                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(oPTform.Height)))
+                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(oPTform.Width)))
+                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(oPTform.Left)))
+                        SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(oPTform.Top)))
                     End If
                 Next
             Case 2       'Overnight
@@ -1246,10 +1246,10 @@ Cancelling:
                         oPTANNUALForm.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         oPTANNUALForm.Top = VB6.TwipsToPixelsY(PTt)
                         oPTANNUALForm.Left = VB6.TwipsToPixelsX(PTL)
-                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Height", CStr(VB6.PixelsToTwipsY(oPTANNUALForm.Height)))
+                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Width", CStr(VB6.PixelsToTwipsX(oPTANNUALForm.Width)))
+                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "Left", CStr(VB6.PixelsToTwipsX(oPTANNUALForm.Left)))
+                        SaveSetting(Get_sVersion(), "AChild" & oPTANNUALForm.Tag, "top", CStr(VB6.PixelsToTwipsY(oPTANNUALForm.Top)))
                     End If
                 Next
             Case 3 'Alternate Hourly form
@@ -1258,10 +1258,10 @@ Cancelling:
                         AHPT.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                         AHPT.Top = VB6.TwipsToPixelsY(PTt)
                         AHPT.Left = VB6.TwipsToPixelsX(PTL)
-                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Height", CStr(VB6.PixelsToTwipsY(AHPT.Height)))
+                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Width", CStr(VB6.PixelsToTwipsX(AHPT.Width)))
+                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "Left", CStr(VB6.PixelsToTwipsX(AHPT.Left)))
+                        SaveSetting(Get_sVersion(), "HAChild" & AHPT.Tag, "top", CStr(VB6.PixelsToTwipsY(AHPT.Top)))
                     End If
                 Next
         End Select
@@ -1292,10 +1292,10 @@ Cancelling:
                             oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
-                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(oPTform.Height)))
+                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(oPTform.Width)))
+                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(oPTform.Left)))
+                            SaveSetting(Get_sVersion(), "HChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(oPTform.Top)))
                         End If
                     End If
                 Next
@@ -1307,10 +1307,10 @@ Cancelling:
                             oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
-                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(oPTform.Height)))
+                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(oPTform.Width)))
+                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(oPTform.Left)))
+                            SaveSetting(Get_sVersion(), "AChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(oPTform.Top)))
                         End If
                     End If
                 Next
@@ -1322,10 +1322,10 @@ Cancelling:
                             oPTform.Size = New System.Drawing.Size(VB6.TwipsToPixelsX(PTw), VB6.TwipsToPixelsY(PTh))
                             oPTform.Top = VB6.TwipsToPixelsY(PTt)
                             oPTform.Left = VB6.TwipsToPixelsX(PTL)
-                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(Me.Height)))
-                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(Me.Width)))
-                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(Me.Left)))
-                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(Me.Top)))
+                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Height", CStr(VB6.PixelsToTwipsY(oPTform.Height)))
+                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Width", CStr(VB6.PixelsToTwipsX(oPTform.Width)))
+                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "Left", CStr(VB6.PixelsToTwipsX(oPTform.Left)))
+                            SaveSetting(Get_sVersion(), "HAChild" & oPTform.Tag, "top", CStr(VB6.PixelsToTwipsY(oPTform.Top)))
                         End If
                     End If
                 Next
