@@ -1187,7 +1187,6 @@ Cancelling:
         Call writeLogItem("mnuSaveAs_Click", False)
         If glNumChildren <> 0 Or MdiChildren.Length <> 0 Then
             Call SavePTCFile(False) 'user wants to save file with new name
-            gbDataChanged = False
         Else
             MsgBox("There are no children in this family.", MsgBoxStyle.Information, "No Save")
         End If

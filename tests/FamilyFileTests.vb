@@ -309,6 +309,10 @@ Public Class FamilyFileTests
                          Assert.True(m.mnuFile1(1).Available)
                          Assert.True(m.mnuFile1(2).Available)
                          Assert.False(m.mnuFile1(3).Available)
+                         ' A Save As cancelled leaves the change unsaved.
+                         ModPTC.gbDataChanged = True
+                         m.mnuSaveAs_Click(m.mnuSaveAs, EventArgs.Empty)
+                         Assert.True(ModPTC.gbDataChanged)
 
                          m.mnuFile1(2).PerformClick()
                      End Using
