@@ -114,10 +114,10 @@ Partial Module ModPTC
                     modHolidays.PutCurrentOVHolidayCaseDataIntoArray(children, UserForm, HOLIDAYS_NOT_INCLUDED)
 
                     UserForm.F1Book1.Selection = UserForm.F1Book1.DefinedName("YEAR4REPORT")
-                    sTemp = Year(vReportYear)
+                    sTemp = UserForm.F1Book1.get_TextSRC(1, 18, 3)
 
                     'Get starting and ending date
-                    If IsDate(sTemp) Then
+                    If IsDate("1/1/" & sTemp) Then
                         ' "1/1" reads the same whether the culture puts month or day first.
                         dFrom = CDate("1/1/" & sTemp)
                     Else

@@ -17,7 +17,7 @@ Public Class HolidayTests
     End Function
 
     ' Children > Change Year: the year typed into its input box, and Yes to resetting the notes.
-    Private Shared Sub ChangeYear(ByVal m As MDIForm1, ByVal sYear As String)
+    Friend Shared Sub ChangeYear(ByVal m As MDIForm1, ByVal sYear As String)
         Using a As New DialogAnswerer(Function(f, s)
                                           If s.StartsWith("This action will reset") Then Return DialogResult.Yes
                                           If f.GetType() IsNot GetType(Form) Then Return DialogResult.OK
@@ -33,7 +33,7 @@ Public Class HolidayTests
     ' filled, work runs on it (posted, so the dialogs its clicks open are answered: each file dialog
     ' gets the next of sFiles typed into its name box, or Cancel for Nothing; a message box OK).
     ' The window is closed after work if still open.
-    Private Shared Function OpenHolidays(ByVal m As MDIForm1, ByVal work As Action(Of frmHolidays), ByVal ParamArray sFiles() As String) As List(Of String)
+    Friend Shared Function OpenHolidays(ByVal m As MDIForm1, ByVal work As Action(Of frmHolidays), ByVal ParamArray sFiles() As String) As List(Of String)
         Dim qFiles As New Queue(Of String)(sFiles)
         Dim bAsked As Boolean = False
         Dim bStarted As Boolean = False
@@ -91,7 +91,7 @@ Public Class HolidayTests
     End Function
 
     ' User-defined row i (U1 for 0) included, with its name and dates.
-    Private Shared Sub EnterUserHoliday(ByVal h As frmHolidays, ByVal sStart As String, ByVal sEnd As String, Optional ByVal i As Short = 0)
+    Friend Shared Sub EnterUserHoliday(ByVal h As frmHolidays, ByVal sStart As String, ByVal sEnd As String, Optional ByVal i As Short = 0)
         h.chkUDInclude(i).CheckState = CheckState.Checked
         h.txtUDHolName(i).Text = "Camp week"
         h.gtUDStartDate(i).Text = sStart

@@ -243,6 +243,30 @@ Public Class PrintingTests
              End Sub)
     End Sub
 
+    ' The holiday sheet of an overnight family set to last year: the user-defined holiday of that
+    ' year is listed on a page of its own.
+    <Fact>
+    Public Sub HolidaySheetListsTheUserHolidaysOfTheFamilysYear()
+        NeedPrinter()
+        OnUi(Sub()
+                 Dim m As MDIForm1 = OpenMain()
+                 PrintSettings()
+                 Try
+                     NewFamily(m, 1, "Anna")
+                     Dim iYear As Integer = Today.Year - 1
+                     HolidayTests.ChangeYear(m, CStr(iYear))
+                     HolidayTests.OpenHolidays(m, Sub(h)
+                                                      HolidayTests.EnterUserHoliday(h, "7/14/" & iYear, "7/16/" & iYear)
+                                                      h.Command1(1).PerformClick()    ' Apply
+                                                  End Sub)
+                     Assert.Equal(2, PrintThroughDialog(m, Ticks(7), 0).Single().Pages.Length)
+                 Finally
+                     CloseAll()
+                     ClearSettings()
+                 End Try
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub HoursSummaryPagesHoldEachChildsFortnights()
         NeedPrinter()
