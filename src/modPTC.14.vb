@@ -30,8 +30,8 @@ Partial Module ModPTC
         ' rechecks the birthday.
         sMonth = DateDiff(DateInterval.Year, dBirthDate, Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
 
-        ' A result below 0 or of 18 and over matches no branch. The combo's selection is then left
-        ' as it was.
+        ' A result below 0, of 19 and over, or of 18 once the birthday has passed, matches no branch.
+        ' The combo's selection is then left as it was.
         If sMonth >= 0 And sMonth < 4 Then
             ' 0 to 3 years
             ComboControl.SelectedIndex = 0
@@ -40,7 +40,7 @@ Partial Module ModPTC
             ' 4 to 6 years
             If sMonth = 4 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, DateSerial(Year(Now), Month(dBirthDate), VB.Day(dBirthDate)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 ' A negative day count means this year's birthday is still ahead. The child has
                 ' not reached the new bracket yet, so the lower index is kept.
                 If sMonth >= 0 Then
@@ -56,7 +56,7 @@ Partial Module ModPTC
             ' 7 to 12 years
             If sMonth = 7 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, DateSerial(Year(Now), Month(dBirthDate), VB.Day(dBirthDate)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 2
                 Else
@@ -70,7 +70,7 @@ Partial Module ModPTC
             ' 13 to 15 years
             If sMonth = 13 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, DateSerial(Year(Now), Month(dBirthDate), VB.Day(dBirthDate)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 3
                 Else
@@ -84,7 +84,7 @@ Partial Module ModPTC
             ' 16 to 17 years
             If sMonth = 16 Then
                 ' we need to check the day of the year
-                sMonth = DateDiff(DateInterval.DayOfYear, CDate(Month(dBirthDate) & "/" & VB.Day(dBirthDate) & "/" & Year(Now)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                sMonth = DateDiff(DateInterval.DayOfYear, DateSerial(Year(Now), Month(dBirthDate), VB.Day(dBirthDate)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 If sMonth >= 0 Then
                     ComboControl.SelectedIndex = 4
                 Else
@@ -93,6 +93,9 @@ Partial Module ModPTC
             Else
                 ComboControl.SelectedIndex = 4
             End If
+        ElseIf sMonth = 18 Then
+            ' 17 until this year's 18th birthday
+            If DateDiff(DateInterval.DayOfYear, DateSerial(Year(Now), Month(dBirthDate), VB.Day(dBirthDate)), Today, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 0 Then ComboControl.SelectedIndex = 4
         End If
 
         ' This is set on every call, even when no bracket matched and the selection did not

@@ -111,6 +111,20 @@ Public Class TwoWeekTests
              End Sub)
     End Sub
 
+    ' Born 18 calendar years ago, with the 18th birthday still to come: 17, the 16-17 bracket.
+    <Fact>
+    Public Sub ChildTheDayBeforeTheEighteenthBirthdayIsInTheOldestBracket()
+        OnUi(Sub()
+                 Dim frmMDI As MDIForm1 = Start()
+                 Try
+                     Dim sBirth As String = Today.AddYears(-18).AddDays(1).ToString("M/d/yyyy", CultureInfo.InvariantCulture)
+                     Assert.Equal(4, NewFamily(frmMDI, "Anna", sBirth).Combo1.SelectedIndex)
+                 Finally
+                     Forget()
+                 End Try
+             End Sub)
+    End Sub
+
     ' F on C7:P18 of Anna (0-3) gives 168 F of 336: 0.5; Ben (13-15) stays 1; average 0.75 -> 75% / 25%.
     ' M on C7:P12 then gives back 84: Anna 252/336 = 0.75; average 0.875 -> 87.5 -> 88% / 12%.
     <Fact>
